@@ -11,7 +11,7 @@ Public Class frmChannelList
     End Sub
 
     Sub channelList_get()
-        If current_user.state < UState.connected Then
+        If current_user.state < UserStatusEnum.CONNECTED Then
             MsgBox("Impossible de récuperer la liste des salons." & vbCrLf & _
                    "Vous n'êtes pas connecté au serveur.", MsgBoxStyle.Information)
             Exit Sub

@@ -24,7 +24,7 @@ Public Class frmDefaultChannelList
     Public Sub channelList_get()
         ' This relies on CONNECTION_STATE values being ordered, with every state below CONNECTED
         ' meaning no usable link.
-        If current_user.state < CONNECTION_STATE.CONNECTED Then
+        If current_user.state < UserStatusEnum.CONNECTED Then
             MsgBox("Impossible de récuperer la liste des salons." & vbCrLf & "Vous n'êtes pas connecté au serveur.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -137,7 +137,7 @@ Public Class frmDefaultChannelList
                 ' A room is full once nbUser reaches defaultchan_limit. Contributors and listed
                 ' operators may still enter it.
                 If DefaultChanList.Item(i).nbUser >= defaultchan_limit Then
-                    If current_user.infos.contribLevel < CONTRIBUTOR_LEVEL.Contributor And OperList_icase_indexOf(realNick(current_user.name)) = -1 Then
+                    If current_user.infos.contribLevel < ContribLevelEnum.U_CONTRIB_EXPIRE_2WEEK And OperList_icase_indexOf(realNick(current_user.name)) = -1 Then
                         MessageBox.Show("Le salon " + default_chan.Replace("#", "*") + " est plein. Essayez d'autres salons." & vbCrLf & vbCrLf & "Seuls les membres contributeurs peuvent rejoindre des salons pleins.", "Lorriren", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Exit Sub
                     End If

@@ -121,7 +121,7 @@ Public Class frmDuplicCreate
             str = str + " :" + txtSubject.Text.Trim
         End If
 
-        If current_user.state < WinsockStates.wsConnected Then
+        If current_user.state < UserStatusEnum.CONNECTED Then
             MsgBox("Impossible de créer une partie." + vbNewLine + "Vous n'êtes pas connecté au serveur.", vbOKOnly + MsgBoxStyle.Information)
         Else
             Gsend(str)

@@ -15,7 +15,7 @@ Public Class frmFriendAdd
 		Dim Pseudo As String = txtPseudo.Text.Trim
 
 		' Any state ranked below CONNECTED means nothing can be sent.
-		If current_user.state < clsUser.STATES.CONNECTED Then
+		If current_user.state < UserStatusEnum.CONNECTED Then
 			MsgBox("Vous n'êtes pas connecté au serveur.", MsgBoxStyle.Exclamation)
 			Exit Sub
 		End If
@@ -46,7 +46,7 @@ Public Class frmFriendAdd
         ' Both branches refuse; contributor level changes only the message, not the limit. nb
         ' equals friends.Count here.
         If nb >= protoclConf.friends_limit Then
-            If current_user.infos.contribLevel < clsUserInfos.CONTRIB_LEVELS.SILVER Then
+            If current_user.infos.contribLevel < ContribLevelEnum.U_CONTRIB_EXPIRE_2WEEK Then
 				MsgBox("Seuls les membres contributeurs peuvent ajouter plus de " & protoclConf.friends_limit & " pseudos", MsgBoxStyle.Information)
                 Exit Sub
             Else

@@ -24,7 +24,7 @@ Public Class frmIgnoreAdd
         sPseudo = txtPseudo.Text.Trim
 
         ' Any state ranked below STATE_CONNECTED is treated as not connected.
-        If current_user.state < STATE.STATE_CONNECTED Then
+        If current_user.state < UserStatusEnum.CONNECTED Then
             MsgBox("Vous n'êtes pas connecté au serveur.", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
@@ -60,7 +60,7 @@ Public Class frmIgnoreAdd
 
         ' At the limit, non-contributors and contributors get different messages.
         If nb >= protoclConf.ignore_limit Then
-            If current_user.infos.contribLevel < contribLevelEnum.CONTRIB Then
+            If current_user.infos.contribLevel < ContribLevelEnum.U_CONTRIB_EXPIRE_2WEEK Then
                 MsgBox("Seuls les membres contributeurs peuvent ajouter plus de " & protoclConf.ignore_limit & " pseudos", MsgBoxStyle.Information)
 
             Else

@@ -19,7 +19,7 @@ Public Class frmUserList
             .runAsBackgroundWorker = True,
             .postFunction = "parseWebData"}
         userListRequest.StartThread()
-        Dim s = userListRequest.result()
+        Dim s = userListRequest.result
     End Sub
 
     Private Sub frmUserList_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing

@@ -46,7 +46,7 @@ Module modConfig
         Const CONFIG_FILE As String = "drt.ini"
         Const UPDATE_HARD_FILE As String = "update"
         Dim osVersion As OperatingSystem
-        Dim sysRootDir As String = System.Environment.SystemDirectory.Substring(0, System.Environment.SystemDirectory.IndexOf("\"))
+        Dim sysRootDir As String = System.Environment.SystemDirectory.Split("\"c)(0)
         Dim configFilePath As String
         Dim updateHardFolder As String
 
@@ -170,7 +170,7 @@ Module modConfig
         End If
 
         If nickMask = "" Then
-            nickMask = Application.StartupPath.Substring(0, Application.StartupPath.IndexOf("\"))
+            nickMask = Application.StartupPath.Split("\"c)(0)
             nickMask = modComputerInfo.VSN(nickMask)
         End If
         systConf.VSN = cryptB12(nickMask, 27)

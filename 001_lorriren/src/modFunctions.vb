@@ -819,7 +819,7 @@ Module modFunctions
 
             strVSN = sr.ReadLine
             strVSN_hc = sr.ReadLine
-            If strHSN = "" OrElse strVSN_hc <> hashB12(strVSN, 1000000) Then
+            If strVSN = "" OrElse strVSN_hc <> hashB12(strVSN, 1000000) Then
                 sr.Close()
                 Return False
             Else

@@ -1,0 +1,86 @@
+Option Strict Off
+Option Explicit On
+
+
+Namespace My
+
+    Partial Friend Class MyApplication
+
+        <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _
+        Public Sub New()
+            MyBase.New(Global.Microsoft.VisualBasic.ApplicationServices.AuthenticationMode.Windows)
+            Me.IsSingleInstance = false
+            Me.EnableVisualStyles = true
+            Me.SaveMySettingsOnExit = true
+            Me.ShutDownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterMainFormCloses
+        End Sub
+
+        Protected Overrides Function OnInitialize(ByVal commandLineArgs As System.Collections.ObjectModel.ReadOnlyCollection(Of String)) As Boolean
+            Config_init_localization()
+            Config_init_version()
+            Return MyBase.OnInitialize(commandLineArgs)
+        End Function
+
+        Protected Overrides Sub OnCreateSplashScreen()
+            Me.SplashScreen = Global.lorriren.My.Forms.frmSplash
+        End Sub
+
+        ''' <summary>
+        ''' Creates the globals and the windows, reads the configuration, and shows the login dialog
+        ''' over the main window once it is shown.
+        ''' </summary>
+        Protected Overrides Sub OnCreateMainForm()
+            board_init_values()
+            current_user.infos = New User
+            currentGame.playerList = New List(Of Player)
+            currentGame.observerList = New List(Of String)
+            mainCnx = New TorvenexSocket
+
+            MDIParent1 = New MDIParent
+            frmMain1 = New frmMain
+            frmChat1 = New frmChat
+            frmLogin1 = New frmLogin
+            frmExchange1 = New frmExchange
+            frmJoker1 = New frmJoker
+            frmChannelList1 = New frmChannelList
+            frmDefaultChannelList1 = New frmDefaultChannelList
+            frmMiniFiche1 = New frmMiniFiche
+            frmviewProfile1 = New frmViewProfile
+            frmAbuseReport1 = New frmAbuseReport
+            frmMotd1 = New frmMotd
+            frmMain1.MdiParent = MDIParent1
+            frmChat1.MdiParent = MDIParent1
+            frmMainWidth = frmMain1.Width
+            mainCnx.m_synchr = frmMain1.synchr
+
+            Config_init_default()
+            async_load_enum()
+            gridList_init(Forms.frmIgnoreList.gridIgnoreList, "blacklist")
+            gridList_init(frmChannelList1.gridchannelList, "channellist")
+            gridList_init(frmDefaultChannelList1.gridchannelList, "default_channellist")
+            gridList_init(Forms.frmUserInChannel.gridUserList, "channel_userlist")
+            gridList_init(Forms.frmFriendList.gridFriendList, "friendlist")
+            gridList_init(Forms.frmGSList.ListDuplic, "gdlist")
+            gridList_init(Forms.frmGSList.ListClassic, "gslist_c")
+            gridList_init(Forms.frmGSList.ListCompetition, "gslist_t")
+            gridList_init(Forms.frmScoreduplic.gridUserList, "scoreduplic_userlist")
+            gridList_init(Forms.frmUserList.gridUserList, "userlist")
+            gridList_init(Forms.frmSearchList.gridSearchList, "searchlist")
+
+            MDIParent1.Opacity = 0
+            AddHandler MDIParent1.Shown, AddressOf MDIParent1_Shown
+            Me.MainForm = MDIParent1
+        End Sub
+
+        Private Sub MDIParent1_Shown(ByVal sender As Object, ByVal e As EventArgs)
+            frmMain1.Show()
+            frmChat1.Show()
+            frmChat1.position()
+            frmMain1.Handle_createFormResize()
+            frmMain1.Workspace_reset()
+            frmChat1.ExWbAds.Navigate(webConf.serv_url & webConf.small_adsPage)
+            frmLogin1.ExWbAds.Navigate(webConf.serv_url & webConf.adsPage)
+            frmLogin1.ShowDialog(MDIParent1)
+        End Sub
+    End Class
+End Namespace
