@@ -17,7 +17,7 @@ Public Class MDIParent
         Return False
     End Function
 
-    Private Sub TSMQuitter_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSMQuitter.Click
+    Private Sub TSMQuitter_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSMQuitter.Click, QuitterToolStripMenuItem.Click
         confirmQuit()
     End Sub
 

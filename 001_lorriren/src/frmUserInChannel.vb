@@ -64,6 +64,11 @@ Public Class frmUserInChannel
 
     End Sub
 
+    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
+        lblDesc.Text = "Actualisation en cours ..."
+        Msend("Names " & gridUserList.Tag.ToString & vbNewLine)
+    End Sub
+
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
 
         Me.Hide()

@@ -851,7 +851,7 @@ Module modFunctions
         Dim myp As Process
         myp = New Process
         myp.StartInfo.UseShellExecute = True
-        myp.StartInfo.FileName = Application.StartupPath & "\updateVersion.exe"
+        myp.StartInfo.FileName = IO.Path.Combine(Application.StartupPath, "updateVersion.exe")
         myp.StartInfo.Arguments = "saveInfo"
 
         Try
@@ -1478,7 +1478,7 @@ Module modFunctions
                 applicationEnd("DOWNLOADING")
             Else
                 Try
-                    Process.Start(Application.StartupPath & "\updateVersion.exe", "update " & latestClientConf.update_link)
+                    Process.Start(IO.Path.Combine(Application.StartupPath, "updateVersion.exe"), "update " & latestClientConf.update_link)
                 Catch ex As Exception
                     MsgBox("Impossible d'accèder au fichier de mise à jour, la réinstallation de lorriren peut corriger le problème." & vbCrLf & vbCrLf & "Code erreur: " & ex.Message, MsgBoxStyle.Exclamation)
                 End Try

@@ -57,10 +57,11 @@ Module ModHTTP_request
             End If
             request.Method = "POST"
             request.ContentType = "application/x-www-form-urlencoded"
-            request.ContentLength = data.Length
-            write = New StreamWriter(request.GetRequestStream(), System.Text.Encoding.Default)
-            write.Write(data)
-            write.Close()
+            Dim bytes() As Byte = System.Text.Encoding.Default.GetBytes(data)
+            request.ContentLength = bytes.Length
+            Using body As Stream = request.GetRequestStream()
+                body.Write(bytes, 0, bytes.Length)
+            End Using
 
             'envoie les requêtes en attente
             Application.DoEvents()

@@ -41,11 +41,11 @@ Public Class Form1
 
         If arg1 = "saveInfo" Then
 
-            strKey = 677
-            strKey = strKey & "b" & 34
-            strKey = strKey & "<KEY_PART_PLACEHOLDER>"
-            strKey = strKey & 1739428
-            strKey = strKey & "df"
+            strKey = "<KEY_PART_1>"
+            strKey = strKey & "<KEY_PART_2>"
+            strKey = strKey & "<KEY_PART_3>"
+            strKey = strKey & "<KEY_PART_4>"
+            strKey = strKey & "<KEY_PART_5>"
 
             saveHardInfo(infoPath, strKey)
 
@@ -64,7 +64,7 @@ Public Class Form1
 
         If btnStart.Tag = "LAUNCH_PROGRAM" Then
 
-            Process.Start(Application.StartupPath & "\lorriren.exe", "updated")
+            Process.Start(Path.Combine(Application.StartupPath, "lorriren.exe"), "updated")
             End
 
         End If
@@ -133,7 +133,7 @@ Public Class Form1
         Using zip As ZipFile = ZipFile.Read(fileZip)
             ' Ecraser
             For Each E As ZipEntry In zip
-                Call E.Extract(Application.StartupPath, True) 'True to replace
+                Call E.Extract(Application.StartupPath, ExtractExistingFileAction.OverwriteSilently) 'True to replace
             Next
         End Using
 
