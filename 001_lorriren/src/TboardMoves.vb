@@ -24,7 +24,7 @@ Partial Public Class Tboard
         For Each c As Char In m.word
             If x > 14 Or y > 14 Then Exit For
             grid_setLetter(grid(x, y), c, letterValue(c))
-            If m.orientation = "V"c Then y += 1 Else x += 1
+            If m.orientation = "V"c Then x += 1 Else y += 1
         Next
     End Sub
 

@@ -13,6 +13,11 @@ Public Class frmDefaultChannelList
 
     End Sub
 
+    Private Sub frmDefaultChannelList_VisibleChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.VisibleChanged
+        ' Mono disables a form shown once before its ShowDialog while the login dialog is open.
+        If Me.Modal Then Me.Enabled = True
+    End Sub
+
     Private Sub frmChannelList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.AutoSize = False
         Me.gridchannelList.ScrollBars = ScrollBars.Both

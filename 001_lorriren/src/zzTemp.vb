@@ -1,1 +1,0 @@
-' TEMPORARY declarations while the pieces are written (not to be committed)

@@ -1,0 +1,91 @@
+Imports System.Reflection
+
+''' <summary>
+''' The program's pages in its WebBrowser controls, shown by the browser stand-in
+''' (stubs/WebBrowserEngine, loaded with MONO_BROWSER_ENGINE=webkit).
+''' </summary>
+Public Class BrowserTests
+
+    ''' <summary>The mouse on the page, as the X server sends it to the view inside the WebBrowser.</summary>
+    Private Shared Sub mouse(ByVal wb As WebBrowser, ByVal what As String, ByVal p As Point, ByVal buttons As MouseButtons)
+        Dim view As Control = wb.Controls.Cast(Of Control)().First(Function(c) c.GetType().Name = "View")
+        GetType(Control).GetMethod(what, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(view, New Object() {New MouseEventArgs(buttons, 1, p.X, p.Y, 0)})
+    End Sub
+
+    ''' <summary>The middle of an element, in the coordinates of the visible part of the page.</summary>
+    Private Shared Function middle(ByVal e As HtmlElement) As Point
+        Dim r As Rectangle = e.OffsetRectangle
+        Return New Point(r.X + r.Width \ 2, r.Y + r.Height \ 2 - e.Document.Body.ScrollTop)
+    End Function
+
+    <Fact>
+    Public Sub Chat_message_is_added_and_scrolled_into_view()
+        Using f As New Form With {.Size = New Size(400, 300)}
+            Dim page As New ChannelTabPage()
+            Dim tabs As New TabControl With {.Dock = DockStyle.Fill}
+            tabs.TabPages.Add(page)
+            f.Controls.Add(tabs)
+            f.Show()
+            For i = 1 To 30
+                page.addHTML("<font color=""#000000"">ligne " & i & "</font><br>")
+            Next
+            page.addHTML("<span id=msg class=pseudo>bob</span> : Bonjour à tous<br>")
+
+            Dim doc = page.wbMessage.Document
+            Dim msg = doc.GetElementById("msg")
+            Assert.Equal("bob", msg.InnerText)
+            Assert.True(doc.Body.ScrollTop > 0)
+            Assert.Equal("msg", doc.GetElementFromPoint(middle(msg)).Id)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Tile_dragged_from_the_rack_lands_on_the_grid_cell()
+        Program.Start()
+        If Not MDIParent1.Visible Then
+            ' As at the start: the main windows are shown, then the login dialog, put aside here.
+            Dim t As New Timer With {.Interval = 50}
+            AddHandler t.Tick, Sub()
+                                   If frmLogin1.Visible Then
+                                       t.Stop()
+                                       frmLogin1.Hide()
+                                   End If
+                               End Sub
+            t.Start()
+            MDIParent1.Show()
+        End If
+        Assert.True(WaitFor(Function() frmMain1.board IsNot Nothing))
+        Dim saved = currentGame
+        Dim savedName = current_user.name
+        Dim board = frmMain1.board
+        Try
+            ' a duplicate round going on, where the player may always place tiles
+            current_user.name = If(savedName, "")
+            currentGame = New TGame With {.gameStatus = GameStatusEnum.G_ACTIVE, .gameType = GameTypeEnum.G_DUPLIC,
+                .playerList = New List(Of Player) From {New Player With {.name = current_user.name}}}
+            board.Grid_reset()
+            board.Tiles_createHandleInRack()
+            frmMain1.board_addLettersToRack("ABCDEFG")
+            Dim tile = board.tiles(0)
+            Dim cell = board.grid(7, 7)
+
+            mouse(frmMain1.wbBoard, "OnMouseDown", middle(tile.element), MouseButtons.Left)
+            mouse(frmMain1.wbBoard, "OnMouseMove", middle(cell.element), MouseButtons.Left)
+            mouse(frmMain1.wbBoard, "OnMouseUp", middle(cell.element), MouseButtons.Left)
+
+            Assert.Same(tile, cell.containedTile)
+            Assert.Same(cell, tile.containerCell)
+            Assert.Equal("grid_7_7", tile.element.Parent.Id)
+            Assert.Same(tile, board.getBoardElementFromPoint(middle(tile.element)))
+        Finally
+            currentGame = saved
+            current_user.name = savedName
+            board.Grid_reset()
+            board.Tiles_createHandleInRack()
+            For Each t In board.tiles.Take(7)
+                t.reset()
+            Next
+        End Try
+    End Sub
+
+End Class

@@ -1,0 +1,396 @@
+Imports System.Collections.Concurrent
+Imports System.Diagnostics
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Reflection
+
+''' <summary>
+''' The server stand-in (stubs/LorrirenServer) on free ports for the login and chat tests; stopped
+''' after them, once the client has closed its session.
+''' </summary>
+Public Class ChatServer
+    Implements IDisposable
+
+    Public ReadOnly Url As String
+    Public ReadOnly IrcPort As Integer
+    Private ReadOnly server As Process
+
+    Public Sub New()
+        Me.New("")
+    End Sub
+
+    Friend Sub New(ByVal options As String)
+        IrcPort = freePort()
+        Dim webPort As Integer = freePort()
+        Url = "http://127.0.0.1:" & webPort
+        Dim exe As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "stubs", "LorrirenServer", "bin", "Release", "net48", "LorrirenServer.exe"))
+        Dim psi As New ProcessStartInfo("mono", """" & exe & """ --web-port " & webPort & " --irc-port " & IrcPort & " " & options)
+        psi.UseShellExecute = False
+        psi.RedirectStandardOutput = True
+        server = Process.Start(psi)
+        server.BeginOutputReadLine()
+        Dim limit As Date = Date.Now.AddSeconds(15)
+        For Each p As Integer In {IrcPort, webPort}
+            Do
+                Try
+                    Using t As New TcpClient("127.0.0.1", p)
+                    End Using
+                    Exit Do
+                Catch ex As SocketException
+                    If Date.Now > limit Then Throw
+                    Threading.Thread.Sleep(100)
+                End Try
+            Loop
+        Next
+    End Sub
+
+    Private Shared Function freePort() As Integer
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        Dim p As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
+        l.Stop()
+        Return p
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ' as the user closing the session: no reconnection to a server that is gone
+        If mainCnx IsNot Nothing AndAlso mainCnx.remotePort = IrcPort Then
+            current_user.allow_auto_reconnect = False
+            EndConnexion("Session closed")
+        End If
+        If Not server.HasExited Then server.Kill()
+    End Sub
+End Class
+
+''' <summary>
+''' Message boxes opened meanwhile are closed and kept as "caption: text"; a Yes/No box gets Answer.
+''' </summary>
+Friend Class Boxes
+    Implements IDisposable
+    Public ReadOnly Seen As New List(Of String)
+    Public Answer As DialogResult = DialogResult.No
+    Private ReadOnly t As New Timer With {.Interval = 100}
+
+    Sub New()
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                   If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                                       Seen.Add(f.Text & ": " & CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                                       f.DialogResult = Answer
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
+
+    Public ReadOnly Property All As String
+        Get
+            Return String.Join(" | ", Seen)
+        End Get
+    End Property
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        t.Stop()
+    End Sub
+End Class
+
+''' <summary>
+''' A second user on a plain IRC connection (only one lorriren runs in the test process).
+''' </summary>
+Friend Class RawIrc
+    Implements IDisposable
+    Public ReadOnly Nick As String
+    Private ReadOnly tcp As TcpClient
+    Private ReadOnly received As New ConcurrentQueue(Of String)
+
+    Sub New(ByVal server As ChatServer, ByVal login As String)
+        Nick = login & "|"
+        tcp = New TcpClient("127.0.0.1", server.IrcPort)
+        Dim reader As New StreamReader(tcp.GetStream())
+        Dim t As New Threading.Thread(Sub()
+                                          Try
+                                              Do
+                                                  Dim l As String = reader.ReadLine()
+                                                  If l Is Nothing Then Exit Do
+                                                  received.Enqueue(l)
+                                              Loop
+                                          Catch ex As Exception
+                                          End Try
+                                      End Sub)
+        t.IsBackground = True
+        t.Start()
+        Send("NICK " & Nick)
+        Send("USER " & login & " 0 * :" & login)
+        WaitLine(" 001 ")
+    End Sub
+
+    Sub Send(ByVal line As String)
+        Dim b = Text.Encoding.UTF8.GetBytes(line & vbCrLf)
+        tcp.GetStream().Write(b, 0, b.Length)
+    End Sub
+
+    ''' <summary>The next received line that holds text; the client under test keeps working meanwhile.</summary>
+    Function WaitLine(ByVal text As String) As String
+        Dim found As String = Nothing
+        Assert.True(WaitFor(Function()
+                                Dim l As String = Nothing
+                                While found Is Nothing AndAlso received.TryDequeue(l)
+                                    If l.Contains(text) Then found = l
+                                End While
+                                Return found IsNot Nothing
+                            End Function, 15), Nick & " n'a pas reçu " & text)
+        Return found
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Send("QUIT :fin")
+        WaitLine("ERROR :Closing Link")
+        tcp.Close()
+    End Sub
+End Class
+
+''' <summary>
+''' The steps of a user at the login window, shared by the login and chat tests.
+''' </summary>
+Friend Module Session
+    ''' <summary>Room names (the second column) shown by the room chooser at the last login.</summary>
+    Public ChooserRows As New List(Of String)
+    Private ReadOnly pending As New List(Of Timer)
+
+    ''' <summary>Runs action once, when form is shown as a dialog.</summary>
+    Public Sub WhenDialog(ByVal form As Form, ByVal action As Action)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               If form.Visible AndAlso form.Modal Then
+                                   t.Stop()
+                                   Try
+                                       action()
+                                   Catch ex As Exception
+                                       Console.WriteLine("WhenDialog " & form.Name & ": " & ex.ToString())
+                                   End Try
+                               End If
+                           End Sub
+        pending.Add(t)
+        t.Start()
+    End Sub
+
+    Public Sub Click(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' The program started, its main window up and the login window shown, pointed at server. The
+    ''' start opens the login window as a dialog over the main window; here it stays a plain window
+    ''' so that the test goes on while it is open.
+    ''' </summary>
+    Public Sub Prepare(ByVal server As ChatServer)
+        For Each t As Timer In pending
+            t.Stop()
+        Next
+        pending.Clear()
+        Program.Start()
+        ' the web answers come back through the message loop, as on the program's UI thread
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        If Not MDIParent1.Visible Then
+            WhenDialog(frmLogin1, Sub() frmLogin1.Hide())
+            MDIParent1.Show()
+            Assert.True(WaitFor(Function() frmMain1.Visible AndAlso Not frmLogin1.Visible))
+        End If
+        webConf.serv_url = server.Url
+        webConf.serv_auth = server.Url
+        webConf.serv_selfcert = server.Url
+        If Not frmLogin1.Visible Then frmLogin1.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Types the nickname and password and presses OK; the room chooser, when it opens, gets room
+    ''' ("" = «Non merci»).
+    ''' </summary>
+    Public Sub TypeLogin(ByVal pseudo As String, ByVal pass As String, Optional ByVal room As String = "")
+        ChooserRows.Clear()
+        WhenDialog(frmDefaultChannelList1, Sub()
+                                               Console.WriteLine("DBG chooser CanSelect=" & frmDefaultChannelList1.btnClose.CanSelect & " formEnabled=" & frmDefaultChannelList1.Enabled & " btnVisible=" & frmDefaultChannelList1.btnClose.Visible & " btnEnabled=" & frmDefaultChannelList1.btnClose.Enabled)
+                                               Dim grid = frmDefaultChannelList1.gridchannelList
+                                               For i As Integer = 0 To grid.RowCount - 1
+                                                   ChooserRows.Add(CStr(grid(1, i).Value))
+                                                   grid.Rows(i).Selected = (CStr(grid(0, i).Tag) = room)
+                                               Next
+                                               If room = "" Then
+                                                   Click(frmDefaultChannelList1.btnClose)
+                                               Else
+                                                   Click(frmDefaultChannelList1.btnJoin)
+                                               End If
+                                           End Sub)
+        frmLogin1.txtUsername.Text = pseudo
+        frmLogin1.txtPassword.Text = pass
+        Console.WriteLine("DBG login CanSelect=" & frmLogin1.btnOK.CanSelect & " formEnabled=" & frmLogin1.Enabled & " visible=" & frmLogin1.Visible & " btnEnabled=" & frmLogin1.btnOK.Enabled & " mdi=" & MDIParent1.Enabled)
+        frmLogin1.btnOK.PerformClick()
+    End Sub
+
+    ''' <summary>Logged in as pseudo (password = pseudo) on server and identified; done again only when needed.</summary>
+    Public Sub LoggedIn(ByVal server As ChatServer, ByVal pseudo As String, Optional ByVal room As String = "")
+        Prepare(server)
+        If current_user.state = UserStatusEnum.AUTHENTIFIED AndAlso mainCnx.Connected AndAlso mainCnx.remotePort = server.IrcPort _
+            AndAlso current_user.name = pseudo & "|" AndAlso room = "" Then Return
+        TypeLogin(pseudo, pseudo, room)
+        Assert.True(WaitFor(Function() ChooserRows.Count > 0 AndAlso current_user.state = UserStatusEnum.AUTHENTIFIED, 20), "pas identifié: " & frmLogin1.LblConnexionState.Text)
+    End Sub
+
+    ''' <summary>The text of the game history panel of the main window.</summary>
+    Public ReadOnly Property History As String
+        Get
+            Return frmMain1.WbGameHistory.Document.Body.InnerText
+        End Get
+    End Property
+End Module
+
+''' <summary>
+''' The web side of the login (frmLogin, parseWebData, check_update, the room chooser) and the web
+''' pages reached once logged in, through the client's own code against the server stand-in.
+''' </summary>
+Public Class LoginTests
+    Implements IClassFixture(Of ChatServer)
+
+    Private ReadOnly server As ChatServer
+
+    Public Sub New(ByVal server As ChatServer)
+        Me.server = server
+    End Sub
+
+    <Fact>
+    Public Sub Login_accepted_fills_the_room_chooser_and_points_at_the_announced_server()
+        Using boxes As New Boxes
+            Prepare(server)
+            TypeLogin("alice", "alice")
+            Assert.True(WaitFor(Function() ChooserRows.Count > 0 AndAlso current_user.state >= UserStatusEnum.CONNECTED, 20), boxes.All)
+            Assert.Contains("lorriren_fr", ChooserRows)
+            Assert.Contains("Aide", ChooserRows)
+            Assert.Equal("[Aucun salon]", ChooserRows.Last)
+            Assert.Matches("^Actuellement \d+ connectés$", frmDefaultChannelList1.lblNbusers.Text)
+            Assert.Equal(server.Url, webConf.server2_url)
+            Assert.Equal(server.IrcPort, mainCnx.remotePort)
+            Assert.Equal("", current_user.default_chan)
+            Assert.Empty(boxes.Seen)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Wrong_password_is_refused_with_the_server_message()
+        Using boxes As New Boxes
+            Prepare(server)
+            TypeLogin("alice", "mauvais")
+            Assert.True(WaitFor(Function() boxes.Seen.Count > 0))
+            Assert.Equal("Erreur de connexion: Mot de passe incorrect", boxes.All)
+            Assert.Equal("Mot de passe incorrect", frmLogin1.LblConnexionState.Text)
+            Assert.Equal("", frmLogin1.txtPassword.Text)
+            Assert.True(frmLogin1.btnOK.Enabled)
+            Assert.Empty(ChooserRows)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Empty_nickname_is_refused_by_the_client()
+        Using boxes As New Boxes
+            Prepare(server)
+            TypeLogin("  ", "alice")
+            Assert.True(WaitFor(Function() boxes.Seen.Count > 0))
+            Assert.Equal("Erreur de connexion: Veuillez entrer votre pseudo", boxes.All)
+            Assert.Equal("*Veuillez entrer votre pseudo", frmLogin1.LblConnexionState.Text)
+            Assert.False(current_user.connecting)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Newer_version_asks_to_update()
+        Using newer As New ChatServer("--version 1.1.11"), boxes As New Boxes
+            Prepare(newer)
+            boxes.Answer = DialogResult.No
+            TypeLogin("bob", "bob")
+            ' declined: the login goes on to the room chooser
+            Assert.True(WaitFor(Function() ChooserRows.Count > 0, 20), boxes.All)
+            Assert.Equal(1, boxes.Seen.Count)
+            Assert.StartsWith("Mise à jour disponible: Votre version actuelle du logiciel est 1.1.10, la version 1.1.11 de lorriren est disponible.", boxes.All)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Connected_users_are_listed_then_sorted_by_points()
+        Using boxes As New Boxes
+            LoggedIn(server, "alice")
+            Using bob As New RawIrc(server, "bob"), carol As New RawIrc(server, "carol")
+                Dim f = Global.lorriren.My.MyProject.Forms.frmUserList
+                Click(frmMain1.btnConnectes)
+                Assert.True(WaitFor(Function() f.lblDesc.Text = "Liste des connectés"), boxes.All)
+                Dim names = Function() Enumerable.Range(0, f.gridUserList.RowCount).Select(Function(i) CStr(f.gridUserList(0, i).Value)).ToList()
+                Assert.Equal({"alice", "bob", "carol"}, names())
+                f.cmbSort.SelectedIndex = 2
+                Assert.Equal({"alice", "carol", "bob"}, names())
+                f.Hide()
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Profile_of_a_player_is_shown()
+        Using boxes As New Boxes
+            LoggedIn(server, "alice")
+            frmChat1.TSMSelectedUser.Text = "bob"
+            frmChat1.TSMPopViewProfile.PerformClick()
+            Dim confirm = Global.lorriren.My.MyProject.Forms.frmProfile_confirm
+            Assert.Equal("bob", confirm.txtPseudo.Text)
+            Click(confirm.btnOK)
+            Assert.True(WaitFor(Function() frmviewProfile1.Visible AndAlso frmviewProfile1.WbProfile.Document IsNot Nothing AndAlso
+                                    frmviewProfile1.WbProfile.Document.Body.InnerText.Contains("Fiche de bob")), boxes.All)
+            Assert.Equal("Fiche d'information de bob", frmviewProfile1.lblDesc.Text)
+            Assert.Contains("1210", frmviewProfile1.WbProfile.Document.Body.InnerText)
+            frmviewProfile1.Hide()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Mini_card_of_a_player_is_shown()
+        Using boxes As New Boxes
+            LoggedIn(server, "alice")
+            Dim confirm = Global.lorriren.My.MyProject.Forms.frmMiniFiche_confirm
+            WhenDialog(confirm, Sub()
+                                    confirm.txtPseudo.Text = "carol"
+                                    Click(confirm.btnOK)
+                                End Sub)
+            MDIParent1.TSMViewMiniFiche.PerformClick()
+            Assert.True(WaitFor(Function() frmMiniFiche1.Visible AndAlso frmMiniFiche1.WbMiniFiche.Document.Body.InnerText.Contains("carol")), boxes.All)
+            Assert.Contains("PM : 1365", frmMiniFiche1.WbMiniFiche.Document.Body.InnerText)
+            frmMiniFiche1.Hide()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Abuse_report_is_posted_and_acknowledged_in_the_history()
+        Using boxes As New Boxes
+            LoggedIn(server, "alice")
+            WhenDialog(frmAbuseReport1, Sub()
+                                            frmAbuseReport1.txtMessage.Text = "insultes répétées"
+                                            Click(frmAbuseReport1.btnOK)
+                                        End Sub)
+            frmChat1.TSMSelectedUser.Text = "bob"
+            frmChat1.TSMAbuseReport.PerformClick()
+            Assert.True(WaitFor(Function() History.Contains("votre signalement contre bob a bien été transmis")), boxes.All)
+            Assert.False(frmAbuseReport1.Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Operators_and_message_of_the_day_come_once_identified()
+        Using boxes As New Boxes
+            Prepare(server)
+            frmMotd1.Hide()
+            operList.Clear()
+            TypeLogin("carol", "carol")
+            Assert.True(WaitFor(Function() current_user.state = UserStatusEnum.AUTHENTIFIED AndAlso operList.Count > 0 AndAlso frmMotd1.Visible, 20), boxes.All)
+            Assert.Equal("modo", operList(0).name)
+            Assert.Equal("Operateur", operList(0).className)
+            frmMotd1.Hide()
+        End Using
+    End Sub
+
+End Class
