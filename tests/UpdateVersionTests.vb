@@ -105,24 +105,25 @@ Public Class UpdateVersionTests
     End Sub
 
     <Fact>
-    Public Sub SaveInfo_writes_six_lines_that_getHardInfo_reads_back()
+    Public Sub SaveInfo_writes_six_lines_that_getHardInfo_reads_back_and_a_tampered_file_is_refused()
+        Program.Start()   ' sets webConf.strkey, the reader's key
         Dim infoPath As String = Application.StartupPath & "\update"
         File.Delete(infoPath)
-        ' the reader's key, as Config_init_default builds webConf.strkey
-        Dim key As String = "<KEY_PART_1>"
-        key = key & "<KEY_PART_2>"
-        key = key & "<KEY_PART_3>"
-        key = key & "<KEY_PART_4>"
-        key = key & "<KEY_PART_5>"
         Dim mac As String = "", vsn As String = "", hsn As String = ""
 
         Assert.True(saveHInfo())    ' runs StartupPath\updateVersion.exe saveInfo
 
-        Assert.Equal(6, File.ReadAllLines(infoPath).Length)
-        Assert.True(getHardInfo(infoPath, key, mac, vsn, hsn))
+        Dim lines() As String = File.ReadAllLines(infoPath)
+        Assert.Equal(6, lines.Length)
+        Assert.True(getHardInfo(infoPath, webConf.strkey, mac, vsn, hsn))
         Assert.Equal(modComputerInfo.MC_V3(), mac)
         Assert.Equal(modComputerInfo.VSN("C:"), vsn)
         Assert.Equal(modComputerInfo.HSN(), hsn)
+
+        lines(2) = If(lines(2).StartsWith("00"), "11", "00") & lines(2).Substring(2)
+        File.WriteAllLines(infoPath, lines)
+        Assert.False(getHardInfo(infoPath, webConf.strkey, mac, vsn, hsn))
+        saveHInfo()
     End Sub
 
 End Class

@@ -1364,6 +1364,7 @@ Module modFunctions
         Dim host_new As String
         host_origin = (New Uri(url_origin)).AbsolutePath
         host_new = (New Uri(url_new)).AbsolutePath
+        If host_new = host_origin Then Return False
 
         Process.Start(url_new)
         Return True
