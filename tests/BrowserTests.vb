@@ -42,28 +42,18 @@ Public Class BrowserTests
     <Fact>
     Public Sub Tile_dragged_from_the_rack_lands_on_the_grid_cell()
         Program.Start()
-        If Not MDIParent1.Visible Then
-            ' As at the start: the main windows are shown, then the login dialog, put aside here.
-            Dim t As New Timer With {.Interval = 50}
-            AddHandler t.Tick, Sub()
-                                   If frmLogin1.Visible Then
-                                       t.Stop()
-                                       frmLogin1.Hide()
-                                   End If
-                               End Sub
-            t.Start()
-            MDIParent1.Show()
-        End If
-        Assert.True(WaitFor(Function() frmMain1.board IsNot Nothing))
-        Dim saved = currentGame
+        Dim savedMain = frmMain1
+        Dim savedGame = currentGame
         Dim savedName = current_user.name
-        Dim board = frmMain1.board
         Try
+            ' a main window of its own, which draws its board when shown
+            frmMain1 = New frmMain()
+            frmMain1.Show()
+            Dim board = frmMain1.board
             ' a duplicate round going on, where the player may always place tiles
             current_user.name = If(savedName, "")
             currentGame = New TGame With {.gameStatus = GameStatusEnum.G_ACTIVE, .gameType = GameTypeEnum.G_DUPLIC,
                 .playerList = New List(Of Player) From {New Player With {.name = current_user.name}}}
-            board.Grid_reset()
             board.Tiles_createHandleInRack()
             frmMain1.board_addLettersToRack("ABCDEFG")
             Dim tile = board.tiles(0)
@@ -78,13 +68,10 @@ Public Class BrowserTests
             Assert.Equal("grid_7_7", tile.element.Parent.Id)
             Assert.Same(tile, board.getBoardElementFromPoint(middle(tile.element)))
         Finally
-            currentGame = saved
+            If frmMain1 IsNot savedMain Then frmMain1.Dispose()
+            frmMain1 = savedMain
+            currentGame = savedGame
             current_user.name = savedName
-            board.Grid_reset()
-            board.Tiles_createHandleInRack()
-            For Each t In board.tiles.Take(7)
-                t.reset()
-            Next
         End Try
     End Sub
 

@@ -20,12 +20,11 @@ Public Class GameServer
         ircPort = freePort()
         webPort = freePort()
         Dim exe As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "stubs", "LorrirenServer", "bin", "Release", "net48", "LorrirenServer.exe"))
-        Dim psi As New ProcessStartInfo("mono", """" & exe & """ --verbose --irc-port " & ircPort & " --web-port " & webPort)
+        Dim psi As New ProcessStartInfo("mono", """" & exe & """ --irc-port " & ircPort & " --web-port " & webPort)
         psi.UseShellExecute = False
         psi.RedirectStandardOutput = True
         psi.EnvironmentVariables("LORRIREN_DUPLIC_SECONDS") = "4"
         server = Process.Start(psi)
-        AddHandler server.OutputDataReceived, Sub(o, e) IO.File.AppendAllText("/tmp/gs_server.log", e.Data & vbLf)
         server.BeginOutputReadLine()
         Dim limit As Date = Date.Now.AddSeconds(15)
         Do
@@ -169,6 +168,16 @@ Public Class GameTests
             t.Start()
             MDIParent1.Show()
             Assert.True(WaitFor(Function() frmMain1.Visible AndAlso Not frmLogin1.Visible))
+        ElseIf Not frmMain1.Visible Then
+            ' another test may have put a new main window in place of the program's
+            frmMain1.MdiParent = MDIParent1
+            frmMain1.Show()
+            mainCnx.m_synchr = frmMain1.synchr
+        End If
+        If mainCnx.Connected Then
+            ' the last session ends first (a Quit, as "Fermer la session" sends)
+            EndConnexion("Session closed")
+            WaitFor(Function() Not mainCnx.Connected, 5)
         End If
         current_user.name = Nick_V1(pseudo)
         current_user.pass = pass
@@ -326,8 +335,8 @@ Public Class GameTests
             check(Function() currentGame.playerList(0).score = expected.point)
             Assert.Equal(expected.word(0), frmMain1.board.grid(7, 7).letter)
             Assert.Equal(expected.word(1), frmMain1.board.grid(7, 8).letter)
+            check(Function() frmMain1.LblPlayerTurnInfo.Text = "Au tour de bob")
             Assert.Equal(7, rack().Length)
-            Assert.Equal("Au tour de bob", frmMain1.LblPlayerTurnInfo.Text)
         End Using
     End Sub
 

@@ -25,11 +25,12 @@ Public Class ChatServer
         Dim webPort As Integer = freePort()
         Url = "http://127.0.0.1:" & webPort
         Dim exe As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "stubs", "LorrirenServer", "bin", "Release", "net48", "LorrirenServer.exe"))
-        Dim psi As New ProcessStartInfo("mono", """" & exe & """ --web-port " & webPort & " --irc-port " & IrcPort & " " & options)
+        ' its output goes to a file (LORRIREN_SERVER_LOG, else nowhere): a pipe read by this process
+        ' breaks when another server started here is stopped
+        Dim log As String = If(Environment.GetEnvironmentVariable("LORRIREN_SERVER_LOG"), "/dev/null")
+        Dim psi As New ProcessStartInfo("/bin/sh", "-c 'exec mono """ & exe & """ --web-port " & webPort & " --irc-port " & IrcPort & " " & options & " --verbose >>" & log & " 2>&1'")
         psi.UseShellExecute = False
-        psi.RedirectStandardOutput = True
         server = Process.Start(psi)
-        server.BeginOutputReadLine()
         Dim limit As Date = Date.Now.AddSeconds(15)
         For Each p As Integer In {IrcPort, webPort}
             Do
@@ -156,13 +157,14 @@ End Class
 Friend Module Session
     ''' <summary>Room names (the second column) shown by the room chooser at the last login.</summary>
     Public ChooserRows As New List(Of String)
+    Public Const NO_ROOM As String = "[Aucun salon]"
     Private ReadOnly pending As New List(Of Timer)
 
-    ''' <summary>Runs action once, when form is shown as a dialog.</summary>
+    ''' <summary>Runs action once, when form is shown as a dialog and takes input.</summary>
     Public Sub WhenDialog(ByVal form As Form, ByVal action As Action)
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
-                               If form.Visible AndAlso form.Modal Then
+                               If form.Visible AndAlso form.Modal AndAlso form.Enabled Then
                                    t.Stop()
                                    Try
                                        action()
@@ -175,14 +177,10 @@ Friend Module Session
         t.Start()
     End Sub
 
-    Public Sub Click(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
-    End Sub
-
     ''' <summary>
-    ''' The program started, its main window up and the login window shown, pointed at server. The
-    ''' start opens the login window as a dialog over the main window; here it stays a plain window
-    ''' so that the test goes on while it is open.
+    ''' The program started, its main window up, pointed at server. The start opens the login window
+    ''' as a dialog over the main window; here it is shown again as a plain window (TypeLogin) so
+    ''' that the test goes on while it is open.
     ''' </summary>
     Public Sub Prepare(ByVal server As ChatServer)
         For Each t As Timer In pending
@@ -197,43 +195,40 @@ Friend Module Session
             MDIParent1.Show()
             Assert.True(WaitFor(Function() frmMain1.Visible AndAlso Not frmLogin1.Visible))
         End If
+        ' the program's message loop, once it has nothing to do
+        Application.RaiseIdle(EventArgs.Empty)
         webConf.serv_url = server.Url
         webConf.serv_auth = server.Url
         webConf.serv_selfcert = server.Url
-        If Not frmLogin1.Visible Then frmLogin1.Show()
     End Sub
 
     ''' <summary>
-    ''' Types the nickname and password and presses OK; the room chooser, when it opens, gets room
-    ''' ("" = «Non merci»).
+    ''' Types the nickname and password and presses OK; in the room chooser, when it opens, room is
+    ''' chosen («Continuer»).
     ''' </summary>
-    Public Sub TypeLogin(ByVal pseudo As String, ByVal pass As String, Optional ByVal room As String = "")
+    Public Sub TypeLogin(ByVal pseudo As String, ByVal pass As String, Optional ByVal room As String = NO_ROOM)
         ChooserRows.Clear()
         WhenDialog(frmDefaultChannelList1, Sub()
-                                               Console.WriteLine("DBG chooser CanSelect=" & frmDefaultChannelList1.btnClose.CanSelect & " formEnabled=" & frmDefaultChannelList1.Enabled & " btnVisible=" & frmDefaultChannelList1.btnClose.Visible & " btnEnabled=" & frmDefaultChannelList1.btnClose.Enabled)
                                                Dim grid = frmDefaultChannelList1.gridchannelList
                                                For i As Integer = 0 To grid.RowCount - 1
                                                    ChooserRows.Add(CStr(grid(1, i).Value))
                                                    grid.Rows(i).Selected = (CStr(grid(0, i).Tag) = room)
                                                Next
-                                               If room = "" Then
-                                                   Click(frmDefaultChannelList1.btnClose)
-                                               Else
-                                                   Click(frmDefaultChannelList1.btnJoin)
-                                               End If
+                                               frmDefaultChannelList1.btnJoin.PerformClick()
                                            End Sub)
+        If Not frmLogin1.Visible Then frmLogin1.Show()
+        Application.RaiseIdle(EventArgs.Empty)
         frmLogin1.txtUsername.Text = pseudo
         frmLogin1.txtPassword.Text = pass
-        Console.WriteLine("DBG login CanSelect=" & frmLogin1.btnOK.CanSelect & " formEnabled=" & frmLogin1.Enabled & " visible=" & frmLogin1.Visible & " btnEnabled=" & frmLogin1.btnOK.Enabled & " mdi=" & MDIParent1.Enabled)
         frmLogin1.btnOK.PerformClick()
     End Sub
 
     ''' <summary>Logged in as pseudo (password = pseudo) on server and identified; done again only when needed.</summary>
-    Public Sub LoggedIn(ByVal server As ChatServer, ByVal pseudo As String, Optional ByVal room As String = "")
+    Public Sub LoggedIn(ByVal server As ChatServer, ByVal pseudo As String)
         Prepare(server)
         If current_user.state = UserStatusEnum.AUTHENTIFIED AndAlso mainCnx.Connected AndAlso mainCnx.remotePort = server.IrcPort _
-            AndAlso current_user.name = pseudo & "|" AndAlso room = "" Then Return
-        TypeLogin(pseudo, pseudo, room)
+            AndAlso current_user.name = pseudo & "|" Then Return
+        TypeLogin(pseudo, pseudo)
         Assert.True(WaitFor(Function() ChooserRows.Count > 0 AndAlso current_user.state = UserStatusEnum.AUTHENTIFIED, 20), "pas identifié: " & frmLogin1.LblConnexionState.Text)
     End Sub
 
@@ -263,7 +258,7 @@ Public Class LoginTests
         Using boxes As New Boxes
             Prepare(server)
             TypeLogin("alice", "alice")
-            Assert.True(WaitFor(Function() ChooserRows.Count > 0 AndAlso current_user.state >= UserStatusEnum.CONNECTED, 20), boxes.All)
+            Assert.True(WaitFor(Function() ChooserRows.Count > 0 AndAlso current_user.state = UserStatusEnum.AUTHENTIFIED, 20), boxes.All)
             Assert.Contains("lorriren_fr", ChooserRows)
             Assert.Contains("Aide", ChooserRows)
             Assert.Equal("[Aucun salon]", ChooserRows.Last)
@@ -307,8 +302,8 @@ Public Class LoginTests
             Prepare(newer)
             boxes.Answer = DialogResult.No
             TypeLogin("bob", "bob")
-            ' declined: the login goes on to the room chooser
-            Assert.True(WaitFor(Function() ChooserRows.Count > 0, 20), boxes.All)
+            ' declined: the login goes on to the room chooser and the identification
+            Assert.True(WaitFor(Function() ChooserRows.Count > 0 AndAlso current_user.state = UserStatusEnum.AUTHENTIFIED, 20), boxes.All)
             Assert.Equal(1, boxes.Seen.Count)
             Assert.StartsWith("Mise à jour disponible: Votre version actuelle du logiciel est 1.1.10, la version 1.1.11 de lorriren est disponible.", boxes.All)
         End Using
@@ -320,7 +315,7 @@ Public Class LoginTests
             LoggedIn(server, "alice")
             Using bob As New RawIrc(server, "bob"), carol As New RawIrc(server, "carol")
                 Dim f = Global.lorriren.My.MyProject.Forms.frmUserList
-                Click(frmMain1.btnConnectes)
+                frmMain1.btnConnectes.PerformClick()
                 Assert.True(WaitFor(Function() f.lblDesc.Text = "Liste des connectés"), boxes.All)
                 Dim names = Function() Enumerable.Range(0, f.gridUserList.RowCount).Select(Function(i) CStr(f.gridUserList(0, i).Value)).ToList()
                 Assert.Equal({"alice", "bob", "carol"}, names())
@@ -339,7 +334,7 @@ Public Class LoginTests
             frmChat1.TSMPopViewProfile.PerformClick()
             Dim confirm = Global.lorriren.My.MyProject.Forms.frmProfile_confirm
             Assert.Equal("bob", confirm.txtPseudo.Text)
-            Click(confirm.btnOK)
+            confirm.btnOK.PerformClick()
             Assert.True(WaitFor(Function() frmviewProfile1.Visible AndAlso frmviewProfile1.WbProfile.Document IsNot Nothing AndAlso
                                     frmviewProfile1.WbProfile.Document.Body.InnerText.Contains("Fiche de bob")), boxes.All)
             Assert.Equal("Fiche d'information de bob", frmviewProfile1.lblDesc.Text)
@@ -355,7 +350,7 @@ Public Class LoginTests
             Dim confirm = Global.lorriren.My.MyProject.Forms.frmMiniFiche_confirm
             WhenDialog(confirm, Sub()
                                     confirm.txtPseudo.Text = "carol"
-                                    Click(confirm.btnOK)
+                                    confirm.btnOK.PerformClick()
                                 End Sub)
             MDIParent1.TSMViewMiniFiche.PerformClick()
             Assert.True(WaitFor(Function() frmMiniFiche1.Visible AndAlso frmMiniFiche1.WbMiniFiche.Document.Body.InnerText.Contains("carol")), boxes.All)
@@ -370,7 +365,7 @@ Public Class LoginTests
             LoggedIn(server, "alice")
             WhenDialog(frmAbuseReport1, Sub()
                                             frmAbuseReport1.txtMessage.Text = "insultes répétées"
-                                            Click(frmAbuseReport1.btnOK)
+                                            frmAbuseReport1.btnOK.PerformClick()
                                         End Sub)
             frmChat1.TSMSelectedUser.Text = "bob"
             frmChat1.TSMAbuseReport.PerformClick()

@@ -89,7 +89,7 @@ Public Class TorvenexSocket
             Dim count As Integer = decoder.GetChars(buffer, 0, n, chars, 0)
             to_ui(AddressOf parseIRCData, New String(chars, 0, count))
         Loop
-        If tcp Is client Then to_ui(AddressOf connection_lost, "")
+        If tcp Is client Then to_ui(AddressOf connection_lost, CStr(tcp.GetHashCode()))
     End Sub
 
     Private Sub to_ui(ByVal target As receivedDelegate, ByVal data As String)
@@ -98,6 +98,8 @@ Public Class TorvenexSocket
     End Sub
 
     Private Sub connection_lost(ByVal data As String)
+        ' a new connection may have been opened meanwhile: only the lost one is closed
+        If client Is Nothing OrElse CStr(client.GetHashCode()) <> data Then Return
         Close()
         current_user.state = UserStatusEnum.DISCONNECTED
         MDIParent1.set_lstatus(False)

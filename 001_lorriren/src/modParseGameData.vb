@@ -229,6 +229,7 @@ Module modParseGameData
                     If args(1).ToLower = current_user.name.ToLower Then
                         frmMain1.Game_interrupt()
                         GameContestCommand_hide()
+                        frmMain1.GameCommand_show(False)
                         currentGame.gameStatus = GameStatusEnum.G_INACTIVE
                         frmMain1.LblPlayerTurnInfo.Text = "Partie quittée"
                         current_user.playing_status = UserPlayingstatusEnum.U_FREE
@@ -442,7 +443,7 @@ Module modParseGameData
 
             End Select
         Catch ex As Exception
-            GameHistory_addMessage("ERROR (code:GDP) " & args(0) & " " & ex.ToString & vbNewLine, Color.Red)
+            GameHistory_addMessage("ERROR (code:GDP): " & args(0) & " " & ex.Message & vbNewLine, Color.Red)
         End Try
     End Sub 'parseGameData
 

@@ -292,7 +292,9 @@ Public Module GameServ
                 Return
             End If
             l.Add(login)
+            Notice(c, reply & " " & String.Join(" ", l))
             If lists Is Friends Then IrcServer.WatchAdd(c, login & "|") Else IrcServer.SilenceAdd(c, login & "|")
+            Return
         ElseIf i >= 0 Then
             l.RemoveAt(i)
         End If

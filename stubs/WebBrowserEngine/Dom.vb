@@ -5,7 +5,6 @@
 ' attaches. Members the program never reaches keep a default value.
 Imports System.ComponentModel
 Imports System.Drawing
-Imports System.IO
 Imports System.Net
 Imports System.Reflection
 Imports System.Text
@@ -479,7 +478,7 @@ Public Class Elem
 
     Public Property TabIndex As Integer Implements IElement.TabIndex
     Public Property Disabled As Boolean Implements IElement.Disabled
-    Public ReadOnly Property ContentStream As Stream Implements IElement.ContentStream
+    Public ReadOnly Property ContentStream As IO.Stream Implements IElement.ContentStream
 End Class
 
 Partial Public Class Doc

@@ -4,7 +4,6 @@
 ' boxes for them), the element under a point, and the mouse and key input of the view turned into
 ' DOM events. Not a renderer: no style sheets, floats or scripts.
 Imports System.Drawing
-Imports System.Drawing.Drawing2D
 Imports System.Drawing.Text
 Imports System.Globalization
 Imports System.IO
@@ -295,7 +294,7 @@ Friend Module Measure
         Return w
     End Function
 
-    ''' <summary>An image from a file path (with \ or /), a file: or an http: address; Nothing if it cannot be read.</summary>
+    ''' <summary>An image from a file path (with \ or /) or a file: address; Nothing otherwise (a box stands for it).</summary>
     Friend Function ImageAt(src As String, baseUrl As String) As Image
         If String.IsNullOrEmpty(src) Then Return Nothing
         Dim img As Image = Nothing
@@ -304,7 +303,7 @@ Friend Module Measure
             Dim u As Uri = Nothing
             Dim p = src.Replace("\"c, "/"c)
             If Not Uri.TryCreate(p, UriKind.Absolute, u) Then Uri.TryCreate(New Uri(baseUrl), p, u)
-            img = Image.FromStream(New MemoryStream(Engine.Download(u)))
+            If u.IsFile Then img = Image.FromStream(New MemoryStream(File.ReadAllBytes(u.LocalPath)))
         Catch ex As Exception
             img = Nothing
         End Try

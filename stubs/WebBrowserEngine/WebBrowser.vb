@@ -63,7 +63,7 @@ Public Class EngineProxy
             Return New ReturnMessage(result, Nothing, 0, m.LogicalCallContext, m)
         Catch ex As TargetInvocationException
             Return New ReturnMessage(ex.InnerException, m)
-        Catch ex As Exception
+        Catch ex As System.Exception
             Return New ReturnMessage(ex, m)
         End Try
     End Function
@@ -179,7 +179,18 @@ Public Class Engine
 
     Private Sub Finish(url As String, html As String, n As Integer)
         If n <> loads OrElse Not Navigating(url) Then Return
-        If html Is Nothing Then html = Fetch(url)
+        If html IsNot Nothing Then
+            Show(url, html)
+            Return
+        End If
+        ' Fetched on a pool thread; the UI thread is not to wait on a request.
+        Threading.Tasks.Task.Run(Sub()
+                                     Dim page = Fetch(url)
+                                     If Not Owner.IsDisposed Then Owner.BeginInvoke(New MethodInvoker(Sub() If n = loads Then Show(url, page)))
+                                 End Sub)
+    End Sub
+
+    Private Sub Show(url As String, html As String)
         Doc = New Doc(Me, url)
         Markup.Parse(Doc.Body, html, True)
         View.Reset()
@@ -218,21 +229,16 @@ Public Class Engine
         Try
             Dim u As New Uri(url)
             If u.Scheme = "about" Then Return ""
-            Return Decode(Download(u))
-        Catch ex As Exception
+            If u.IsFile Then Return Decode(File.ReadAllBytes(u.LocalPath))
+            Dim rq = WebRequest.Create(u)
+            rq.Timeout = 10000
+            Using rs = rq.GetResponse(), st = rs.GetResponseStream(), m As New MemoryStream
+                st.CopyTo(m)
+                Return Decode(m.ToArray())
+            End Using
+        Catch ex As System.Exception
             Return "<b>Impossible d'afficher la page</b><br>" & WebUtility.HtmlEncode(url) & "<br>" & WebUtility.HtmlEncode(ex.Message)
         End Try
-    End Function
-
-    ''' <summary>A file, or an http answer (10 seconds at most).</summary>
-    Friend Shared Function Download(u As Uri) As Byte()
-        If u.IsFile Then Return File.ReadAllBytes(u.LocalPath)
-        Dim rq = WebRequest.Create(u)
-        rq.Timeout = 10000
-        Using rs = rq.GetResponse(), st = rs.GetResponseStream(), m As New MemoryStream
-            st.CopyTo(m)
-            Return m.ToArray()
-        End Using
     End Function
 
     ''' <summary>UTF-8, or Latin-1 when the bytes are not UTF-8.</summary>

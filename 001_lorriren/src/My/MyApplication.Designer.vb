@@ -69,7 +69,22 @@ Namespace My
 
             MDIParent1.Opacity = 0
             AddHandler MDIParent1.Shown, AddressOf MDIParent1_Shown
+            AddHandler System.Windows.Forms.Application.Idle, AddressOf dialogs_giveBack
             Me.MainForm = MDIParent1
+        End Sub
+
+        ''' <summary>
+        ''' Mono gives the windows that a dialog disabled back only when the dialog is closed; the
+        ''' dialogs here end hidden (login, room chooser, reports...): once no shown dialog is
+        ''' enabled, the shown dialogs, or else all the windows, are enabled again.
+        ''' </summary>
+        Private Sub dialogs_giveBack(ByVal sender As Object, ByVal e As EventArgs)
+            Dim forms = System.Windows.Forms.Application.OpenForms.Cast(Of Form)().ToList()
+            Dim dialogs = forms.Where(Function(f) f.Visible AndAlso f.Modal).ToList()
+            If dialogs.Any(Function(f) f.Enabled) Then Return
+            For Each f As Form In If(dialogs.Count > 0, dialogs, forms)
+                f.Enabled = True
+            Next
         End Sub
 
         Private Sub MDIParent1_Shown(ByVal sender As Object, ByVal e As EventArgs)
