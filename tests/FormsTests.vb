@@ -99,21 +99,9 @@ Public Class FormsTests
 
     <Fact>
     Public Sub Background_colour_is_applied_saved_and_reloaded()
-        async_load_enum()
-        check_async_enum_loaded()
+        Program.Start()
+        Dim name As String = current_user.name
         current_user.name = "fondtest|"
-        frmMain1 = New frmMain()
-        frmMain1.board = New Tboard()
-        frmMain1.board.Tiles_draw()
-        ' the cell styles that drawing the board in its browser would give
-        For x As Integer = 0 To 14
-            For y As Integer = 0 To 14
-                frmMain1.board.grid(x, y).cellStyle = frmMain1.board.gridCellStyle.clone()
-            Next
-        Next
-        frmExchange1 = New frmExchange()
-        frmExchange1.board = New TboardExchange()
-        frmExchange1.board.Tiles_draw()
         frmMain1.setBackGroundColor(Color.WhiteSmoke)
 
         Dim f As New frmParamBackground()
@@ -126,6 +114,8 @@ Public Class FormsTests
         frmMain1.setBackGroundColor(Color.WhiteSmoke)
         config_load_settings()
         Assert.Equal(Color.LightBlue, frmMain1.getBackGroundColor())
+        f.Close()
+        current_user.name = name
     End Sub
 
     <Fact>
@@ -134,8 +124,8 @@ Public Class FormsTests
         server.Start()
         scrabConf.serv_pass = ""
         current_user.name = "salontest|"
-        current_user.infos = Nothing
         protoclConf.chan_create = 0
+        Dim programCnx As TorvenexSocket = mainCnx
         mainCnx = New TorvenexSocket()
         mainCnx.Connect("127.0.0.1", CType(server.LocalEndpoint, IPEndPoint).Port)
         Dim cnx = server.AcceptTcpClient()
@@ -155,6 +145,7 @@ Public Class FormsTests
         Loop Until line Is Nothing OrElse line.StartsWith("JOIN")
         cnx.Close()
         server.Stop()
+        mainCnx = programCnx
         current_user.state = UserStatusEnum.NOT_CONNECTED
         Assert.Equal("JOIN #mon_salon secret", line)
     End Sub

@@ -6,59 +6,18 @@ Imports System.Net.Sockets
 Imports System.Reflection
 
 ''' <summary>
-''' Starts the server stand-in (stubs/LorrirenServer) on free ports for the game tests, and stops it
-''' after them. Its duplicate rounds last 4 seconds.
-''' </summary>
-Public Class GameServer
-    Implements IDisposable
-
-    Public Shared ircPort As Integer
-    Public Shared webPort As Integer
-    Private ReadOnly server As Process
-
-    Public Sub New()
-        ircPort = freePort()
-        webPort = freePort()
-        Dim exe As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "stubs", "LorrirenServer", "bin", "Release", "net48", "LorrirenServer.exe"))
-        Dim psi As New ProcessStartInfo("mono", """" & exe & """ --irc-port " & ircPort & " --web-port " & webPort)
-        psi.UseShellExecute = False
-        psi.RedirectStandardOutput = True
-        psi.EnvironmentVariables("LORRIREN_DUPLIC_SECONDS") = "4"
-        server = Process.Start(psi)
-        server.BeginOutputReadLine()
-        Dim limit As Date = Date.Now.AddSeconds(15)
-        Do
-            Try
-                Using t As New TcpClient("127.0.0.1", ircPort)
-                End Using
-                Exit Do
-            Catch ex As SocketException
-                If Date.Now > limit Then Throw
-                Threading.Thread.Sleep(100)
-            End Try
-        Loop
-    End Sub
-
-    Private Shared Function freePort() As Integer
-        Dim l As New TcpListener(IPAddress.Loopback, 0)
-        l.Start()
-        Dim p As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
-        l.Stop()
-        Return p
-    End Function
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        If Not server.HasExited Then server.Kill()
-    End Sub
-End Class
-
-''' <summary>
 ''' The game service through the client's own code (connect_to_serv, parseIRCData, parseBotData,
 ''' parseGameData, the forms) against the server stand-in; a second player talks to it on a plain
 ''' connection.
 ''' </summary>
 Public Class GameTests
-    Implements IClassFixture(Of GameServer)
+    Implements IClassFixture(Of ChatServer)
+
+    Private Shared server As ChatServer
+
+    Public Sub New(ByVal fixture As ChatServer)
+        server = fixture
+    End Sub
 
     ''' <summary>A second player on a plain IRC connection: it registers, answers botChat and identifies.</summary>
     Private Class RawPlayer
@@ -69,7 +28,7 @@ Public Class GameTests
 
         Sub New(ByVal login As String)
             Nick = login & "|"
-            tcp = New TcpClient("127.0.0.1", GameServer.ircPort)
+            tcp = New TcpClient("127.0.0.1", server.IrcPort)
             Dim reader As New StreamReader(tcp.GetStream())
             Dim t As New Threading.Thread(Sub()
                                               Try
@@ -152,28 +111,10 @@ Public Class GameTests
     ''' </summary>
     Private Shared Sub login(ByVal pseudo As String, ByVal pass As String)
         Program.Start()
-        webConf.serv_url = "http://127.0.0.1:" & GameServer.webPort
+        webConf.serv_url = server.Url
         scrabConf.server1 = "127.0.0.1"
-        scrabConf.serv_port = GameServer.ircPort
+        scrabConf.serv_port = server.IrcPort
         Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
-        If Not MDIParent1.Visible Then
-            ' the start opens the login window as a dialog over the main window: it is closed here
-            Dim t As New Timer With {.Interval = 50}
-            AddHandler t.Tick, Sub()
-                                   If frmLogin1.Visible AndAlso frmLogin1.Modal Then
-                                       t.Stop()
-                                       frmLogin1.Hide()
-                                   End If
-                               End Sub
-            t.Start()
-            MDIParent1.Show()
-            Assert.True(WaitFor(Function() frmMain1.Visible AndAlso Not frmLogin1.Visible))
-        ElseIf Not frmMain1.Visible Then
-            ' another test may have put a new main window in place of the program's
-            frmMain1.MdiParent = MDIParent1
-            frmMain1.Show()
-            mainCnx.m_synchr = frmMain1.synchr
-        End If
         If mainCnx.Connected Then
             ' the last session ends first (a Quit, as "Fermer la session" sends)
             EndConnexion("Session closed")
@@ -190,7 +131,7 @@ Public Class GameTests
     End Sub
 
     Private Shared Sub asAlice()
-        If current_user.state <> UserStatusEnum.AUTHENTIFIED OrElse realNick(current_user.name) <> "alice" OrElse mainCnx.remotePort <> GameServer.ircPort Then login("alice", "alice")
+        If current_user.state <> UserStatusEnum.AUTHENTIFIED OrElse realNick(current_user.name) <> "alice" OrElse mainCnx.remotePort <> server.IrcPort Then login("alice", "alice")
         Assert.Equal(UserStatusEnum.AUTHENTIFIED, current_user.state)
         If is_playing() Then
             Gsend("GPART")

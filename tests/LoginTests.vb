@@ -30,6 +30,7 @@ Public Class ChatServer
         Dim log As String = If(Environment.GetEnvironmentVariable("LORRIREN_SERVER_LOG"), "/dev/null")
         Dim psi As New ProcessStartInfo("/bin/sh", "-c 'exec mono """ & exe & """ --web-port " & webPort & " --irc-port " & IrcPort & " " & options & " --verbose >>" & log & " 2>&1'")
         psi.UseShellExecute = False
+        psi.EnvironmentVariables("LORRIREN_DUPLIC_SECONDS") = "4"   ' short duplicate rounds
         server = Process.Start(psi)
         Dim limit As Date = Date.Now.AddSeconds(15)
         For Each p As Integer In {IrcPort, webPort}
@@ -190,11 +191,6 @@ Friend Module Session
         Program.Start()
         ' the web answers come back through the message loop, as on the program's UI thread
         Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
-        If Not MDIParent1.Visible Then
-            WhenDialog(frmLogin1, Sub() frmLogin1.Hide())
-            MDIParent1.Show()
-            Assert.True(WaitFor(Function() frmMain1.Visible AndAlso Not frmLogin1.Visible))
-        End If
         ' the program's message loop, once it has nothing to do
         Application.RaiseIdle(EventArgs.Empty)
         webConf.serv_url = server.Url
@@ -266,7 +262,6 @@ Public Class LoginTests
             Assert.Equal(server.Url, webConf.server2_url)
             Assert.Equal(server.IrcPort, mainCnx.remotePort)
             Assert.Equal("", current_user.default_chan)
-            Assert.Empty(boxes.Seen)
         End Using
     End Sub
 

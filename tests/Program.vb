@@ -2,10 +2,12 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Runs lorriren's own start (My.MyApplication) in the test process, without its message loop: the
-''' globals, the windows and the configuration are made as when the program starts.
+''' globals, the windows and the configuration are made as when the program starts, the main window
+''' is shown and the login dialog it opens is hidden once it is up.
 ''' </summary>
 Public Module Program
     Private started As Boolean
+    Public loginShownOverMain As Boolean
 
     Public Sub Start()
         If started Then Return
@@ -14,6 +16,15 @@ Public Module Program
         Config_init_version()
         Dim app As New lorriren.My.MyApplication()
         app.GetType().GetMethod("OnCreateMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing)
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   If Not (frmLogin1.Visible AndAlso frmLogin1.Modal) Then Return
+                                   timer.Stop()
+                                   loginShownOverMain = frmLogin1.Owner Is MDIParent1 AndAlso frmMain1.Visible AndAlso frmChat1.Visible AndAlso frmMain1.MdiParent Is MDIParent1
+                                   frmLogin1.Hide()
+                               End Sub
+        timer.Start()
+        MDIParent1.Show()
     End Sub
 
     ''' <summary>

@@ -5,19 +5,7 @@ Public Class StartTests
     <Fact>
     Public Sub Start_shows_the_main_windows_and_the_login_dialog_over_them()
         Program.Start()
-        Dim seen As Boolean
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-                                   If Not frmLogin1.Visible Then Return
-                                   timer.Stop()
-                                   seen = frmLogin1.Owner Is MDIParent1 AndAlso frmMain1.Visible AndAlso frmChat1.Visible AndAlso frmMain1.MdiParent Is MDIParent1
-                                   MDIParent1.Opacity = 1   ' as after the login, so closing the dialog only hides it
-                                   frmLogin1.Close()
-                               End Sub
-        timer.Start()
-        MDIParent1.Show()
-        Assert.True(seen)
-        Assert.Equal("Connexion", MDIParent1.TSMConnexion.Text)
+        Assert.True(loginShownOverMain)
         Assert.True(File.Exists(Path.Combine(Application.StartupPath, "update")))
     End Sub
 

@@ -33,7 +33,7 @@ Public Class frmChannelCreate
             Exit Sub
         End If
 
-        If current_user.infos IsNot Nothing AndAlso current_user.infos.PM < protoclConf.chan_create Then
+        If current_user.infos.PM < protoclConf.chan_create Then
             MsgBox("Il faut au moins " & protoclConf.chan_create & " PM pour créer un salon", MsgBoxStyle.Information)
             Exit Sub
         End If
