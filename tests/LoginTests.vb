@@ -335,6 +335,7 @@ Public Class LoginTests
             Assert.Equal("Fiche d'information de bob", frmviewProfile1.lblDesc.Text)
             Assert.Contains("1210", frmviewProfile1.WbProfile.Document.Body.InnerText)
             frmviewProfile1.Hide()
+            confirm.Dispose()   ' an owned form left to the finalizer breaks the end of the run
         End Using
     End Sub
 
