@@ -172,10 +172,13 @@ Public Class Engine
     Friend Sub Start(url As String, html As String)
         loads += 1
         Dim n = loads
-        If Owner IsNot Nothing AndAlso Not Owner.IsDisposed Then Owner.BeginInvoke(New MethodInvoker(Sub() Finish(url, html, n)))
+        ' posted to the UI thread, not through the control: its window may be gone meanwhile
+        If ui Is Nothing Then ui = New WindowsFormsSynchronizationContext()
+        If Owner IsNot Nothing AndAlso Not Owner.IsDisposed Then ui.Post(Sub(o) Finish(url, html, n), Nothing)
     End Sub
 
     Private loads As Integer
+    Private Shared ui As Threading.SynchronizationContext
 
     Private Sub Finish(url As String, html As String, n As Integer)
         If n <> loads OrElse Not Navigating(url) Then Return
@@ -186,7 +189,7 @@ Public Class Engine
         ' Fetched on a pool thread; the UI thread is not to wait on a request.
         Threading.Tasks.Task.Run(Sub()
                                      Dim page = Fetch(url)
-                                     If Not Owner.IsDisposed Then Owner.BeginInvoke(New MethodInvoker(Sub() If n = loads Then Show(url, page)))
+                                     ui.Post(Sub(o) If n = loads AndAlso Not Owner.IsDisposed Then Show(url, page), Nothing)
                                  End Sub)
     End Sub
 
