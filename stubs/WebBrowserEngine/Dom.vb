@@ -760,7 +760,8 @@ Friend Module Markup
     End Sub
 
     Private Sub AddText(parent As Elem, raw As String)
-        Dim s = WebUtility.HtmlDecode(raw)
+        ' as browsers do, "&nbsp" without its ";" is a space too
+        Dim s = WebUtility.HtmlDecode(System.Text.RegularExpressions.Regex.Replace(raw, "&nbsp(?!;)", "&nbsp;"))
         Dim last = parent.Kids.LastOrDefault()
         If last IsNot Nothing AndAlso last.Tag = "#text" Then
             last.Text &= s
