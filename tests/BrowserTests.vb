@@ -75,4 +75,15 @@ Public Class BrowserTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Help_page_is_loaded_in_its_window()
+        Program.Start()
+        Dim frmHelp = Global.lorriren.My.MyProject.Forms.frmHelp
+        frmHelp.Show()
+        frmHelp.loadHelp()
+        Assert.True(WaitFor(Function() frmHelp.wbHelp.Document IsNot Nothing AndAlso frmHelp.wbHelp.Document.Body IsNot Nothing AndAlso
+                                frmHelp.wbHelp.Document.Body.InnerText.Contains("Aide sur lorriren")))
+        frmHelp.Hide()
+    End Sub
+
 End Class

@@ -69,7 +69,7 @@ Public Class FormsTests
         Assert.Equal("list=available&zip=0&lang=FR&last_request=0", web.body)
         Assert.Equal("Liste des joueurs libres", f.lblDesc.Text)
         Assert.Equal(1234L, userAvailableList_lastWebRequest)
-        Assert.Equal(MAX_USERLIST_ASK_DELAY, userAvailableList_askDelay)
+        Assert.InRange(userAvailableList_askDelay, MAX_USERLIST_ASK_DELAY - 5, MAX_USERLIST_ASK_DELAY)   ' counted down each second by the main window
         Assert.Equal(3, f.gridSearchList.RowCount)
         Assert.Equal("alice", f.gridSearchList(0, 0).Value)
         Assert.Equal("bonnie", f.gridSearchList(0, 2).Value)
