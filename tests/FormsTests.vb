@@ -120,6 +120,7 @@ Public Class FormsTests
 
     <Fact>
     Public Sub A_room_is_created_by_its_first_join()
+        Program.Start()
         Dim server As New TcpListener(IPAddress.Loopback, 0)
         server.Start()
         scrabConf.serv_pass = ""
