@@ -19,68 +19,6 @@ Public Class GameTests
         server = fixture
     End Sub
 
-    ''' <summary>A second player on a plain IRC connection: it registers, answers botChat and identifies.</summary>
-    Private Class RawPlayer
-        Implements IDisposable
-        Private ReadOnly tcp As TcpClient
-        Private ReadOnly received As New ConcurrentQueue(Of String)
-        Public ReadOnly Nick As String
-
-        Sub New(ByVal login As String)
-            Nick = login & "|"
-            tcp = New TcpClient("127.0.0.1", server.IrcPort)
-            Dim reader As New StreamReader(tcp.GetStream())
-            Dim t As New Threading.Thread(Sub()
-                                              Try
-                                                  Do
-                                                      Dim l As String = reader.ReadLine()
-                                                      If l Is Nothing Then Exit Do
-                                                      If l.Contains("HPING:") Then
-                                                          send("PRIVMSG botChat HPONG:1111" & hashB12(l.Substring(l.IndexOf("HPING:") + 6).Trim, 1000000) & "1111")
-                                                          Gs("CLIENT Later 1.1.10 4 LINUX")
-                                                      ElseIf l.Contains(":G_IDENTIFY") Then
-                                                          Gs("IDENTIFY2 " & getMd5Hash(login) & " 1-2-3 4-5-6 7-8-9 123")
-                                                      End If
-                                                      received.Enqueue(l)
-                                                  Loop
-                                              Catch ex As Exception
-                                              End Try
-                                          End Sub)
-            t.IsBackground = True
-            t.Start()
-            send("NICK " & Nick)
-            send("USER " & login & " 0 * :" & login)
-            WaitLine(":G_AUTH OK")
-        End Sub
-
-        Sub send(ByVal line As String)
-            Dim b = Text.Encoding.UTF8.GetBytes(line & vbCrLf)
-            tcp.GetStream().Write(b, 0, b.Length)
-        End Sub
-
-        Sub Gs(ByVal cmd As String)
-            send("PRIVMSG gameserv " & cmd)
-        End Sub
-
-        ''' <summary>The next line that contains text (the client under test keeps working meanwhile).</summary>
-        Function WaitLine(ByVal text As String) As String
-            Dim found As String = Nothing
-            Assert.True(WaitFor(Function()
-                                    Dim l As String = Nothing
-                                    While found Is Nothing AndAlso received.TryDequeue(l)
-                                        If l.Contains(text) Then found = l
-                                    End While
-                                    Return found IsNot Nothing
-                                End Function, 15), Nick & " n'a pas reçu " & text)
-            Return found
-        End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            send("QUIT :fin")
-            tcp.Close()
-        End Sub
-    End Class
-
     Private Shared ReadOnly Property Forms As lorriren.My.MyProject.MyForms
         Get
             Return Global.lorriren.My.MyProject.Forms
@@ -140,11 +78,11 @@ Public Class GameTests
     End Sub
 
     ''' <summary>alice creates a classic game, bob joins it: the game starts, alice plays first.</summary>
-    Private Shared Function startGame(ByVal contest As String) As RawPlayer
+    Private Shared Function startGame(ByVal contest As String) As RawIrc
         asAlice()
         Gsend("GCREATE C 2 60 0 0 " & contest & " 0 9999 +")
         check(Function() currentGame.gameStatus = GameStatusEnum.G_INITIALIZE)
-        Dim bob As New RawPlayer("bob")
+        Dim bob As New RawIrc(server, "bob", True)
         Try
             bob.Gs("GJOIN " & currentGame.gameID)
             check(Function() currentGame.gameStatus = GameStatusEnum.G_ACTIVE AndAlso frmMain1.btnValider.Enabled)
@@ -188,7 +126,7 @@ Public Class GameTests
     <Fact>
     Public Sub Friend_is_added_then_removed()
         asAlice()
-        Using bob As New RawPlayer("bob")
+        Using bob As New RawIrc(server, "bob", True)
             Dim f As New frmFriendAdd
             f.txtPseudo.Text = "bob"
             click(f.btnOK)
@@ -229,7 +167,7 @@ Public Class GameTests
     <Fact>
     Public Sub Proposed_games_are_listed()
         asAlice()
-        Using bob As New RawPlayer("bob")
+        Using bob As New RawIrc(server, "bob", True)
             bob.Gs("GCREATE T 3 0 600 0 A 0 9999 +")
             check(Function() GSList.Any(Function(g) g.creator = "bob|"))
             gsList_askDelay = 0
@@ -362,7 +300,7 @@ Public Class GameTests
     <Fact>
     Public Sub Invitation_opens_the_join_confirmation()
         asAlice()
-        Using bob As New RawPlayer("bob")
+        Using bob As New RawIrc(server, "bob", True)
             bob.Gs("GINVITE alice| C 90 0 0 A +")
             Dim f As frmJoinConfirm = Nothing
             Assert.True(WaitFor(Function()

@@ -98,7 +98,8 @@ Friend Class Boxes
 End Class
 
 ''' <summary>
-''' A second user on a plain IRC connection (only one lorriren runs in the test process).
+''' A second user on a plain IRC connection (only one lorriren runs in the test process); as a player
+''' it also answers botChat and identifies to gameserv.
 ''' </summary>
 Friend Class RawIrc
     Implements IDisposable
@@ -106,7 +107,7 @@ Friend Class RawIrc
     Private ReadOnly tcp As TcpClient
     Private ReadOnly received As New ConcurrentQueue(Of String)
 
-    Sub New(ByVal server As ChatServer, ByVal login As String)
+    Sub New(ByVal server As ChatServer, ByVal login As String, Optional ByVal player As Boolean = False)
         Nick = login & "|"
         tcp = New TcpClient("127.0.0.1", server.IrcPort)
         Dim reader As New StreamReader(tcp.GetStream())
@@ -115,6 +116,12 @@ Friend Class RawIrc
                                               Do
                                                   Dim l As String = reader.ReadLine()
                                                   If l Is Nothing Then Exit Do
+                                                  If player AndAlso l.Contains("HPING:") Then
+                                                      Send("PRIVMSG botChat HPONG:1111" & hashB12(l.Substring(l.IndexOf("HPING:") + 6).Trim, 1000000) & "1111")
+                                                      Gs("CLIENT Later 1.1.10 4 LINUX")
+                                                  ElseIf player AndAlso l.Contains(":G_IDENTIFY") Then
+                                                      Gs("IDENTIFY2 " & getMd5Hash(login) & " 1-2-3 4-5-6 7-8-9 123")
+                                                  End If
                                                   received.Enqueue(l)
                                               Loop
                                           Catch ex As Exception
@@ -125,11 +132,16 @@ Friend Class RawIrc
         Send("NICK " & Nick)
         Send("USER " & login & " 0 * :" & login)
         WaitLine(" 001 ")
+        If player Then WaitLine(":G_AUTH OK")
     End Sub
 
     Sub Send(ByVal line As String)
         Dim b = Text.Encoding.UTF8.GetBytes(line & vbCrLf)
         tcp.GetStream().Write(b, 0, b.Length)
+    End Sub
+
+    Sub Gs(ByVal cmd As String)
+        Send("PRIVMSG gameserv " & cmd)
     End Sub
 
     ''' <summary>The next received line that holds text; the client under test keeps working meanwhile.</summary>
