@@ -364,7 +364,8 @@ Public Class MDIParent
             ' NotifyIcon, found by reflection, because NotifyIcon shows its ContextMenuStrip only
             ' on a right click by default.
             Dim mi = GetType(NotifyIcon).GetMethod("ShowContextMenu", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-            mi.Invoke(NotifyIcon1, Nothing)
+            ' Mono's NotifyIcon has no such method; its menu opens at the pointer, as on a right click.
+            If mi Is Nothing Then CTMNotifyIcon.Show(Cursor.Position) Else mi.Invoke(NotifyIcon1, Nothing)
         End If
     End Sub
 

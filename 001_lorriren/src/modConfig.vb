@@ -360,14 +360,14 @@ Module modConfig
         frmMain1.board.Tiles_setTextFamily(myFontFamily)
         frmMain1.board.setGridTextFamily(myFontFamily)
 
-        If frmExchange1.board IsNot Nothing Then frmExchange1.board.Tiles_setTextFamily(myFontFamily)
+        frmExchange1.board.Tiles_setTextFamily(myFontFamily)
 
         If (fontSize <= 0) Then fontSize = DEFAULT_TILES_FONT_SIZE
 
         If (fontSize > 0) Then
             frmMain1.board.Tiles_setTextFontSize(fontSize)
             frmMain1.board.setGridTextFontSize(fontSize)
-            If frmExchange1.board IsNot Nothing Then frmExchange1.board.Tiles_setTextFontSize(fontSize)
+            frmExchange1.board.Tiles_setTextFontSize(fontSize)
         End If
     End Sub
 
