@@ -119,7 +119,7 @@ Public Class ChatTests
                 Say("*causerie", "Bonjour bob, ça va ?")
                 Assert.EndsWith("PRIVMSG #causerie :Bonjour bob, ça va ?", bob.WaitLine("PRIVMSG #causerie"))
                 Assert.Contains("alice: Bonjour bob, ça va ?", Shown("#causerie"))
-                bob.Send("PRIVMSG #causerie :Très bien, merci")
+                bob.Send("PRIVMSG #causerie Très bien, merci")
                 Assert.True(WaitFor(Function() Shown("#causerie").Contains("bob: Très bien, merci")), boxes.All)
             End Using
         End Using
@@ -130,7 +130,7 @@ Public Class ChatTests
         Using boxes As New Boxes
             LoggedIn(server, "alice")
             Using bob As New RawIrc(server, "bob")
-                bob.Send("PRIVMSG alice| :msg:Coucou alice")
+                bob.Send("PRIVMSG alice| msg:Coucou alice")
                 Assert.True(WaitFor(Function() Shown(myChannels(0)).Contains("bob vous dit: Coucou alice")), boxes.All)
                 Assert.Contains("bob", frmChat1.cmbDestinataire.Items.Cast(Of String))
                 Say("bob", "Salut bob")
@@ -268,6 +268,54 @@ Public Class ChatTests
             Assert.False(Global.lorriren.My.MyProject.Forms.frmReconnect.Visible)
             Assert.Equal("Connecté", MDIParent1.TSSlblStatus.Text)
             Assert.Equal(server.IrcPort, mainCnx.remotePort)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Failed_reconnection_says_so()
+        Using boxes As New Boxes
+            LoggedIn(server, "alice")
+            Dim ports = {scrabConf.serv_port, scrabConf.serv2_port, scrabConf.serverTunnel_port, scrabConf.serverTunnel2_port}
+            Try
+                ' the server can no longer be reached on any of its ports, then the connection is lost
+                scrabConf.serv_port = 1
+                scrabConf.serv2_port = 1
+                scrabConf.serverTunnel_port = 1
+                scrabConf.serverTunnel2_port = 1
+                Dim field = GetType(TorvenexSocket).GetField("client", BindingFlags.NonPublic Or BindingFlags.Instance)
+                CType(field.GetValue(mainCnx), TcpClient).Client.Shutdown(SocketShutdown.Both)
+                Dim reconnect = Global.lorriren.My.MyProject.Forms.frmReconnect
+                Assert.True(WaitFor(Function() reconnect.lblDesc.Text.StartsWith("Impossible de se connecter au serveur de chat."), 20), reconnect.lblDesc.Text)
+                Assert.Contains("Impossible de se connecter au serveur de jeu.", boxes.All)
+                reconnect.Hide()
+            Finally
+                scrabConf.serv_port = ports(0)
+                scrabConf.serv2_port = ports(1)
+                scrabConf.serverTunnel_port = ports(2)
+                scrabConf.serverTunnel2_port = ports(3)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Refreshed_users_list_shows_each_user_once()
+        Using boxes As New Boxes
+            LoggedIn(server, "alice")
+            Using bob As New RawIrc(server, "bob")
+                bob.Send("JOIN #actualiser")
+                bob.WaitLine(" 366 ")
+                JoinFromList("#actualiser")
+                Dim chan = getChannelByName("#actualiser")
+                chan.getTabPage.btnUsers.PerformClick()
+                Dim list = Global.lorriren.My.MyProject.Forms.frmUserInChannel
+                For i As Integer = 1 To 2
+                    list.Button4.PerformClick()
+                    Assert.True(WaitFor(Function() list.lblDesc.Text = ""), boxes.All)
+                Next
+                Assert.Equal({"alice", "bob"}, Enumerable.Range(0, list.gridUserList.RowCount).Select(Function(i) CStr(list.gridUserList(1, i).Value)).OrderBy(Function(n) n))
+                Assert.Equal("(2)", chan.getTabPage.btnUsers.Text)
+                list.Hide()
+            End Using
         End Using
     End Sub
 

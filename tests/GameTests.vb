@@ -233,10 +233,77 @@ Public Class GameTests
     <Fact>
     Public Sub Exchange_gives_new_letters()
         Using bob = startGame("A")
-            frmMain1.Exchange(rack().Substring(0, 3))
+            ' in the exchange window, three tiles of the rack go to the row of the tiles to change
+            Dim ex As frmExchange = frmExchange1
+            WhenDialog(ex, Sub()
+                               For i As Integer = 0 To 2
+                                   ex.board.rackCell_TileDragDrop(ex.board.rack(i), ex.board.tiles(i))
+                               Next
+                               click(ex.btnChange)
+                           End Sub)
+            click(frmMain1.BtnEchanger)
+            ' the program's message loop, once it has nothing to do
+            Application.RaiseIdle(EventArgs.Empty)
             bob.WaitLine(":G_EXCHANGE alice| 3")
             check(Function() currentGame.currentPlayerNum = 1)
             Assert.Equal(7, rack().Length)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Tile_size_is_saved_and_applied_at_the_next_login()
+        asAlice()
+        Dim f = Forms.frmParamTiles
+        WhenDialog(f, Sub()
+                          f.cmbTextFontSize.SelectedItem = 22
+                          click(f.btnApply)
+                      End Sub)
+        click(MDIParent1.TSMParamTiles)
+        Assert.Equal("22", GetSetting("Lorriren", "frmParamTiles", "textSizealice"))
+        ' the boards as a new start makes them, then the next login
+        frmMain1.board.Tiles_setTextFontSize(10)
+        frmExchange1.board.Tiles_setTextFontSize(10)
+        login("alice", "alice")
+        Assert.Equal(22, frmMain1.board.Tiles_getFontFontSize())
+        Assert.Equal(22, frmExchange1.board.tiles(0).tileStyle.fontsize)
+    End Sub
+
+    <Fact>
+    Public Sub Refused_options_are_not_sent()
+        login("bob", "bob")
+        Using boxes As New Boxes
+            Dim options = Forms.frmGameOptions
+            WhenDialog(options, Sub()
+                                    options.chkGameRated.Checked = True
+                                    options.chkInvitedOnly.Checked = True
+                                    click(options.btnOK)
+                                    click(options.btnCancel)
+                                End Sub)
+            Forms.frmGameCreate.Show()
+            click(Forms.frmGameCreate.btnOptions)
+            Assert.Contains("Options réservées aux membres contributeurs.", boxes.All)
+            click(Forms.frmGameCreate.btnOK)
+            check(Function() currentGame.gameStatus = GameStatusEnum.G_INITIALIZE)
+            Assert.Equal("+", currentGame.Goptions)
+        End Using
+        Gsend("GPART")
+    End Sub
+
+    <Fact>
+    Public Sub Fourth_invitation_shows_after_three_refusals()
+        asAlice()
+        Using bob As New RawIrc(server, "bob", True)
+            Dim id As String = Nothing
+            For i As Integer = 1 To 4
+                bob.Gs("GINVITE alice| " & If(id, "C 90 0 0 A +"))
+                Dim f As frmJoinConfirm = Nothing
+                Assert.True(WaitFor(Function()
+                                        f = Application.OpenForms.OfType(Of frmJoinConfirm).FirstOrDefault()
+                                        Return f IsNot Nothing
+                                    End Function), "invitation " & i)
+                id = f.gameID
+                click(f.btnCancel)
+            Next
         End Using
     End Sub
 

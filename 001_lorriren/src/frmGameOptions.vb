@@ -36,6 +36,13 @@ Public Class frmGameOptions
             frmGameInvite.options_changed = ""
         End If
 
+        ' Options refused to a non-contributor reach no calling form.
+        If (chkGameTimeLimit.Checked Or chkGameRated.Checked Or chkEventDetect.Checked Or chkInvitedOnly.Checked) And current_user.infos.contribLevel < 2 Then
+            MsgBox("Options réservées aux membres contributeurs.", MsgBoxStyle.Information)
+            ' The dialog stays open; options_changed stays empty for the calling form.
+            Exit Sub
+        End If
+
         'Time limit
         If chkGameTimeLimit.Checked Then
             If from = frmGameCreate.Name Then
@@ -77,16 +84,10 @@ Public Class frmGameOptions
             iRequired = True
         End If
         If iRequired Then
-            If current_user.infos.contribLevel < 2 Then
-                MsgBox("Options réservées aux membres contributeurs.", MsgBoxStyle.Information)
-                ' The dialog stays open; options_changed stays empty for the calling form.
-                Exit Sub
-            Else
-                If from = frmGameCreate.Name Then
-                    frmGameCreate.options_changed = "*Options ajoutées"
-                ElseIf from = frmGameInvite.Name Then
-                    frmGameInvite.options_changed = "*Options ajoutées"
-                End If
+            If from = frmGameCreate.Name Then
+                frmGameCreate.options_changed = "*Options ajoutées"
+            ElseIf from = frmGameInvite.Name Then
+                frmGameInvite.options_changed = "*Options ajoutées"
             End If
         End If
 

@@ -50,10 +50,13 @@ Public Class frmJoinConfirm
         End If
 
         ' Reached only when no monitoring is required or its terms were accepted. The invite
-        ' counter drops only on an actual join, never on Cancel.
+        ' counter drops when the window closes (FormClosed), whatever closes it.
         Gsend("GJOIN " & gameID & vbCrLf)
-        nb_windows_notify_invite -= 1
         Me.Close()
+    End Sub
+
+    Private Sub frmJoinConfirm_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        nb_windows_notify_invite -= 1
     End Sub
 
     Private Sub btnOK_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles btnOK.KeyDown

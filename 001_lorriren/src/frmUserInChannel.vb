@@ -66,6 +66,11 @@ Public Class frmUserInChannel
 
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         lblDesc.Text = "Actualisation en cours ..."
+        ' the room's lists are filled again by the answer (353, then 366)
+        Dim chan As Channel = getChannelByName(gridUserList.Tag.ToString)
+        chan.users.Clear()
+        chan.opers.Clear()
+        chan.userList_received = False
         Msend("Names " & gridUserList.Tag.ToString & vbNewLine)
     End Sub
 

@@ -384,7 +384,7 @@ Module modFunctions
             If nb_connexion_tries > 1 Then
                 GameHistory_addMessage("Tentative de reconnexion..." & (nb_connexion_tries - 1) & vbCrLf, Color.Green)
                 nb_connexion_tries = nb_connexion_tries - 1
-                connect_to_serv()
+                connect_to_serv(is_auto_reconnect)
             Else
                 frmLogin1.controlsLock(False)
                 MessageBox.Show("Impossible de se connecter au serveur de jeu." & vbCrLf & "Erreur: " & socket_ex.NativeErrorCode() & vbCrLf & vbCrLf & "Vérifiez que: " & vbCrLf & "1. Vous êtes bien connecté à Internet." & vbCrLf & "2. Votre firewall, antivirus ou serveur proxy ne bloque pas la connexion à Lorriren." & vbCrLf & "Puis réessayez.", "Erreur de connexion", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -399,7 +399,7 @@ Module modFunctions
             If nb_connexion_tries > 1 Then
                 GameHistory_addMessage("Tentative de reconnexion..." & (nb_connexion_tries - 1) & vbCrLf, Color.Green)
                 nb_connexion_tries = nb_connexion_tries - 1
-                connect_to_serv()
+                connect_to_serv(is_auto_reconnect)
             Else
                 frmLogin1.controlsLock(False)
                 MessageBox.Show("Impossible de se connecter au serveur de jeu." & vbCrLf & "Erreur: Systeme" & vbCrLf & vbCrLf & "Vérifiez que vous etes connecté à Internet et ré-essayez.", "Erreur de connexion", MessageBoxButtons.OK, MessageBoxIcon.Warning)

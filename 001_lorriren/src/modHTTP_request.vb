@@ -95,7 +95,9 @@ Module ModHTTP_request
             request = WebRequest.Create(url)
             request.Timeout = 30000 'timeout in millisecond
             response = request.GetResponse()
-            myImage = Drawing.Image.FromStream(response.GetResponseStream())
+            ' a copy, so the response (and its connection to the server) can be closed
+            myImage = New Bitmap(Drawing.Image.FromStream(response.GetResponseStream()))
+            response.Close()
         Catch ex As WebException
             Throw ex
         Catch ex As Exception

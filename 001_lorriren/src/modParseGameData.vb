@@ -216,6 +216,7 @@ Module modParseGameData
                     p.playerStatus = PlayerStatusEnum.P_WAIT
                     If PlayerList_indexOf(p.name) = -1 Then
                         frmMain1.currentGame_addPlayer(p)
+                        async_loadUser_Image(p.name)
                         If p.name.ToLower <> current_user.name.ToLower Then
                             GameHistory_addMessage(realNick(p.name) & " a rejoint la partie" & vbNewLine, Color.Green)
                         End If
@@ -429,6 +430,7 @@ Module modParseGameData
                                 p = New Player
                                 p.name = fields(0)
                                 frmMain1.currentGame_addPlayer(p)
+                                async_loadUser_Image(p.name)
                                 j = PlayerList_indexOf(fields(0))
                             End If
                             currentGame.playerList(j).PM = CInt(fields(1))

@@ -258,7 +258,7 @@ Public Module GameServ
         c.PlayingStatus = 0
         Console.WriteLine("GameServ: " & c.Nick & " identifié")
         Notice(c, "G_AUTH OK " & acc.classLevel & " " & acc.className & " " & acc.contribLevel & " " & acc.PM & " " & acc.note & " " & acc.escape_mark & " " & acc.PMD)
-        Notice(c, "G_PROTOCL friends_limit=" & FRIENDS_LIMIT & " ignore_limit=" & IGNORE_LIMIT & " can_kban=" & If(acc.classLevel > 0, 1, 0) & " can_admin=0")
+        Notice(c, "G_PROTOCL friends_limit=" & FRIENDS_LIMIT & " ignore_limit=" & IGNORE_LIMIT & " can_kban=" & If(acc.classLevel > 0, 1, 0) & " can_admin=" & If(acc.classLevel >= 2, 1, 0))
         Notice(c, "G_FRIENDS " & String.Join(" ", ListOf(Friends, acc.login)))
         For Each f As String In ListOf(Friends, acc.login)
             IrcServer.WatchAdd(c, f & "|")

@@ -420,13 +420,12 @@ Public Module IrcServer
         c.Send(Num(c, "266") & " " & n & " " & maxUsers & " :Utilisateurs globaux actuels: " & n & " Max: " & maxUsers)
     End Sub
 
-    ' PRIVMSG/NOTICE: the text is everything after the target, raw (one leading ":" dropped).
+    ' PRIVMSG/NOTICE: the text is everything after the target, raw, as the client sends it (with no ":" marker).
     Private Sub DoMessage(ByVal c As Client, ByVal cmd As String, ByVal rest As String)
         rest = rest.TrimStart()
         Dim sp As Integer = rest.IndexOf(" "c)
         Dim target As String = If(sp < 0, rest, rest.Substring(0, sp))
         Dim text As String = If(sp < 0, "", rest.Substring(sp + 1))
-        If text.StartsWith(":") Then text = text.Substring(1)
         If target = "" Then
             c.Send(Num(c, "411") & " :Pas de destinataire (" & cmd & ")")
             Return
