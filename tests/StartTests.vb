@@ -10,6 +10,25 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub Start_sizes_the_board_from_the_main_window()
+        Program.Start()
+        Dim boardWidth As Integer = frmMain1.wbBoard.Width
+        ' a resize there and back: the board keeps the size that the start gave it
+        frmMain1.Width += 1
+        frmMain1.Width -= 1
+        Assert.Equal(boardWidth, frmMain1.wbBoard.Width)
+        For Each c As Control In {frmMain1.ScorePanel1, frmMain1.lblMoveInfo, frmMain1.btnContest}
+            Dim r As Rectangle = c.Bounds
+            Dim p As Control = c.Parent
+            While p IsNot frmMain1
+                r.Offset(p.Location)
+                p = p.Parent
+            End While
+            Assert.True(frmMain1.ClientRectangle.Contains(r), c.Name & " " & r.ToString)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub Without_drt_ini_the_start_shows_its_error_and_ends()
         Dim folder As String = Path.Combine(Path.GetTempPath(), "lorriren_ec1260")
         If Directory.Exists(folder) Then Directory.Delete(folder, True)

@@ -92,6 +92,8 @@ Namespace My
             frmChat1.Show()
             frmChat1.position()
             frmMain1.Handle_createFormResize()
+            ' The board was sized at Load from the screen width; the resize path sizes it from the main window.
+            frmMain1.frmMain1_resize(frmMain1, EventArgs.Empty)
             frmMain1.Workspace_reset()
             ' the exchange window makes its board when it loads (frmExchange.init)
             frmExchange1.Show()
