@@ -320,6 +320,39 @@ Public Class ChatTests
     End Sub
 
     <Fact>
+    Public Sub Session_closed_in_four_rooms_brings_back_the_login()
+        Using boxes As New Boxes
+            LoggedIn(server, "modo")
+            JoinFromList("#lorriren_fr")
+            JoinFromList("#Aide")
+            JoinFromList("#Operateur")
+            Dim create = Global.lorriren.My.MyProject.Forms.frmChannelCreate
+            WhenDialog(create, Sub()
+                                   create.txtChannel.Text = "salle modo"
+                                   create.btnOK.PerformClick()
+                               End Sub)
+            frmMain1.btnChat.PerformClick()
+            frmChannelList1.btnCreate.PerformClick()
+            Assert.True(WaitFor(Function() getChannelByName("#salle_modo") IsNot Nothing AndAlso getChannelByName("#salle_modo").active), boxes.All)
+            frmChannelList1.Hide()
+            ' a later room chosen, then a click in its messages
+            Dim operateur = getChannelByName("#Operateur").getTabPage
+            frmChat1.TabChat.SelectTab(operateur)
+            operateur.wbMessage.Focus()
+            Dim shown As Boolean = False
+            WhenDialog(frmLogin1, Sub()
+                                      shown = True
+                                      frmLogin1.Hide()
+                                  End Sub)
+            boxes.Answer = DialogResult.Yes
+            MDIParent1.TSMConnexion.PerformClick()
+            Assert.True(shown, boxes.All)
+            Assert.Equal("Connexion", MDIParent1.TSMConnexion.Text)
+            LoggedIn(server, "modo")
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Room_chosen_at_login_is_joined_once_identified()
         Using boxes As New Boxes
             Prepare(server)

@@ -215,6 +215,7 @@ Public Class frmMain
         MDIParent1.update_windowCaption()
 
 
+        frmChat1.TabChat.Focus()
         frmChat1.TabChat.Controls.Clear()
         frmChat1.cmbDestinataire.Text = ""
         frmChat1.cmbDestinataire.Items.Clear()
