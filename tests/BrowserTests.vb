@@ -86,4 +86,15 @@ Public Class BrowserTests
         frmHelp.Hide()
     End Sub
 
+    <Fact>
+    Public Sub Letters_typed_on_the_board_go_to_the_page_not_to_the_mnemonics()
+        Program.Start()
+        Dim view As Control = frmMain1.wbBoard.Controls.Cast(Of Control)().First(Function(c) c.GetType().Name = "View")
+        ' each typed character, as the message loop offers it to the view before dispatching it: none is
+        ' taken as a mnemonic of the windows (the menus of MDIParent, É&changer)
+        For Each c As Char In "fjuco"
+            Assert.False(view.PreProcessMessage(Message.Create(view.Handle, &H102, New IntPtr(AscW(c)), IntPtr.Zero)), c)
+        Next
+    End Sub
+
 End Class

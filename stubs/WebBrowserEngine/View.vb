@@ -136,6 +136,11 @@ Public Class View
         eng.Doc.ActiveElem.FireUp("KeyPress", New EventInfo With {.Key = AscW(e.KeyChar)})
     End Sub
 
+    ''' <summary>Typed characters go to the page, as in a browser, not to the windows' mnemonics (Alt+letter still opens a menu).</summary>
+    Protected Overrides Function IsInputChar(charCode As Char) As Boolean
+        Return True
+    End Function
+
     Private Shared Function LinkOf(e As Elem) As Elem
         While e IsNot Nothing AndAlso Not (e.Tag = "a" AndAlso e.Attr("href") IsNot Nothing)
             e = TryCast(e.ParentNode, Elem)
