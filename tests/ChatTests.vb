@@ -109,6 +109,27 @@ Public Class ChatTests
     End Sub
 
     <Fact>
+    Public Sub Room_bar_keeps_its_topic_and_buttons_when_the_chat_is_restored()
+        Using boxes As New Boxes
+            LoggedIn(server, "alice")
+            Using bob As New RawIrc(server, "bob")
+                bob.Send("JOIN #barre")
+                bob.WaitLine(" 366 ")
+                bob.Send("TOPIC #barre :Le sujet du salon")
+                bob.WaitLine(" TOPIC ")
+                JoinFromList("#barre")
+                Dim tp = getChannelByName("#barre").getTabPage
+                frmChat1.WindowState = FormWindowState.Maximized
+                frmChat1.WindowState = FormWindowState.Normal
+                Application.DoEvents()
+                Assert.Equal("Le sujet du salon", tp.lblTopic.Text)
+                Assert.All(tp.TSTChanControl.Items.Cast(Of ToolStripItem)(), Sub(i) Assert.Equal(ToolStripItemPlacement.Main, i.Placement))
+                Assert.True(tp.lblTopic.Bounds.Right <= tp.btnInOut.Bounds.X AndAlso tp.btnInOut.Bounds.X < tp.btnUsers.Bounds.X AndAlso tp.btnUsers.Bounds.X < tp.btnClose.Bounds.X)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Message_goes_between_two_users_of_a_room()
         Using boxes As New Boxes
             LoggedIn(server, "alice")

@@ -66,6 +66,11 @@ Public Class Channel
         ' The topic label keeps at least 80 px. For example, width 400 with three 30 px buttons
         ' gives 400 - 90 - 35 = 275.
         _tabPage.lblTopic.Width = Math.Max(80, parent_width - _tabPage.btnInOut.Width - _tabPage.btnUsers.Width - _tabPage.btnClose.Width - 35)
+        ' Under Mono the strip is not laid out again when an item's width changes, so items it moved
+        ' to the overflow while the label was wider would stay there. Items coming back from the
+        ' overflow get their places only on the second layout.
+        _tabPage.TSTChanControl.PerformLayout()
+        _tabPage.TSTChanControl.PerformLayout()
     End Sub
 
     Public ReadOnly Property getTabPage() As ChannelTabPage
