@@ -347,6 +347,8 @@ Public Class ChatTests
             JoinFromList("#lorriren_fr")
             JoinFromList("#Aide")
             JoinFromList("#Operateur")
+            ' a tab made after login, with the topic the server gave at the join (332)
+            Assert.Equal("Salon des opérateurs", getChannelByName("#Operateur").getTabPage.lblTopic.Text)
             Dim create = Global.lorriren.My.MyProject.Forms.frmChannelCreate
             WhenDialog(create, Sub()
                                    create.txtChannel.Text = "salle modo"

@@ -21,6 +21,8 @@ Public Class TorvenexSocket
     Private stream As NetworkStream
 
     Private Delegate Sub receivedDelegate(ByVal data As String)
+    Private ReadOnly pending As New Queue(Of String)
+    Private parsing As Boolean
 
     Public ReadOnly Property Connected As Boolean
         Get
@@ -87,9 +89,27 @@ Public Class TorvenexSocket
             End Try
             If n <= 0 Then Exit Do
             Dim count As Integer = decoder.GetChars(buffer, 0, n, chars, 0)
-            to_ui(AddressOf parseIRCData, New String(chars, 0, count))
+            to_ui(AddressOf parse, New String(chars, 0, count))
         Loop
         If tcp Is client Then to_ui(AddressOf connection_lost, CStr(tcp.GetHashCode()))
+    End Sub
+
+    ''' <summary>
+    ''' Hands the chunks to parseIRCData one after the other: a chunk that comes while the parser
+    ''' still works on an earlier one (a new room tab waits for its page and lets the window
+    ''' messages run) is parsed after it, so the replies to a JOIN find their room.
+    ''' </summary>
+    Private Sub parse(ByVal data As String)
+        pending.Enqueue(data)
+        If parsing Then Return
+        parsing = True
+        Try
+            While pending.Count > 0
+                parseIRCData(pending.Dequeue())
+            End While
+        Finally
+            parsing = False
+        End Try
     End Sub
 
     Private Sub to_ui(ByVal target As receivedDelegate, ByVal data As String)
