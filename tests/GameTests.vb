@@ -17,6 +17,9 @@ Public Class GameTests
 
     Public Sub New(ByVal fixture As ChatServer)
         server = fixture
+        ' answers of background requests (players' pictures) come back on the windows' thread, as
+        ' under the program's message loop
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
     End Sub
 
     Private Shared ReadOnly Property Forms As lorriren.My.MyProject.MyForms
