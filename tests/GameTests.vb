@@ -28,12 +28,6 @@ Public Class GameTests
         End Get
     End Property
 
-    Private Shared ReadOnly Property History As String
-        Get
-            Return frmMain1.WbGameHistory.Document.Body.InnerText
-        End Get
-    End Property
-
     ''' <summary>Waits for the condition; on failure the game history tells what the client saw.</summary>
     Private Shared Sub check(ByVal cond As Func(Of Boolean), Optional ByVal seconds As Integer = 10)
         If Not WaitFor(cond, seconds) Then

@@ -27,7 +27,7 @@ Public Class frmGameOptions
     End Sub
 
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
-        Dim iRequired As Boolean = False 'Pour savoir si ce niveau de membrre est necessaire
+        Dim iRequired As Boolean = chkGameTimeLimit.Checked Or chkGameRated.Checked Or chkEventDetect.Checked Or chkInvitedOnly.Checked 'Pour savoir si ce niveau de membrre est necessaire
 
         'Reset values
         If from = frmGameCreate.Name Then
@@ -37,7 +37,7 @@ Public Class frmGameOptions
         End If
 
         ' Options refused to a non-contributor reach no calling form.
-        If (chkGameTimeLimit.Checked Or chkGameRated.Checked Or chkEventDetect.Checked Or chkInvitedOnly.Checked) And current_user.infos.contribLevel < 2 Then
+        If iRequired And current_user.infos.contribLevel < 2 Then
             MsgBox("Options réservées aux membres contributeurs.", MsgBoxStyle.Information)
             ' The dialog stays open; options_changed stays empty for the calling form.
             Exit Sub
@@ -52,8 +52,6 @@ Public Class frmGameOptions
             ElseIf from = frmGameInvite.Name Then
                 frmGameInvite.gameTimeLimit = CType(cbxGameTimeLimit.SelectedItem.ToString.Split(" ")(0), Integer)
             End If
-
-            iRequired = True
         End If
         'Game rated
         If from = frmGameCreate.Name Then
@@ -62,26 +60,17 @@ Public Class frmGameOptions
         ElseIf from = frmGameInvite.Name Then
             frmGameInvite.opt_gameRated = Not chkGameRated.Checked
         End If
-        If chkGameRated.Checked Then
-            iRequired = True
-        End If
         'Event Detect
         If from = frmGameCreate.Name Then
             frmGameCreate.opt_eventDetect = chkEventDetect.Checked
         ElseIf from = frmGameInvite.Name Then
             frmGameInvite.opt_eventDetect = chkEventDetect.Checked
         End If
-        If chkEventDetect.Checked Then
-            iRequired = True
-        End If
         'Invited only
         If from = frmGameCreate.Name Then
             frmGameCreate.opt_invitedOnly = chkInvitedOnly.Checked
         ElseIf from = frmGameInvite.Name Then
             frmGameInvite.opt_invitedOnly = chkInvitedOnly.Checked
-        End If
-        If chkInvitedOnly.Checked Then
-            iRequired = True
         End If
         If iRequired Then
             If from = frmGameCreate.Name Then
