@@ -372,6 +372,7 @@ Public Class ChatTests
             Assert.True(shown, boxes.All)
             Assert.Equal("Connexion", MDIParent1.TSMConnexion.Text)
             LoggedIn(server, "modo")
+            Assert.True(WaitFor(Function() MDIParent1.TSSlblNbusers.Visible), MDIParent1.TSSlblNbusers.Text)
         End Using
     End Sub
 

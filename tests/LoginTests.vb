@@ -304,6 +304,27 @@ Public Class LoginTests
     End Sub
 
     <Fact>
+    Public Sub Lost_password_link_opens_the_page_in_the_users_browser()
+        ' the user's browser, as xdg-open finds it with no desktop: a script that writes the URL it gets
+        Dim dir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Directory.CreateDirectory(dir)
+        Dim browser As String = Path.Combine(dir, "browser")
+        File.WriteAllText(browser, "#!/bin/sh" & vbLf & "echo ""$1"" > """ & dir & "/url""" & vbLf)
+        Process.Start("chmod", "+x " & browser).WaitForExit()
+        Environment.SetEnvironmentVariable("BROWSER", browser)
+        Using boxes As New Boxes
+            Prepare(server)
+            If Not frmLogin1.Visible Then frmLogin1.Show()
+            Dim link = frmLogin1.lnkLostPass
+            GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
+            Assert.True(WaitFor(Function() File.Exists(Path.Combine(dir, "url"))), boxes.All)
+            Assert.Equal(server.Url & "/donnepassword.php", File.ReadAllText(Path.Combine(dir, "url")).Trim())
+            Assert.Empty(boxes.Seen)
+            Assert.True(frmLogin1.Visible)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Newer_version_asks_to_update()
         Using newer As New ChatServer("--version 1.1.11"), boxes As New Boxes
             Prepare(newer)

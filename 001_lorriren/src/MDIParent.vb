@@ -158,6 +158,7 @@ Public Class MDIParent
         Else
             TSSlblNbusers.Text = nbusers & " connectés sur lorriren..."
         End If
+        TSSlblNbusers.Visible = True
     End Sub
 
     Public Sub set_lstatus(ByVal connected As Boolean)

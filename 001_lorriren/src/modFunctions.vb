@@ -1366,7 +1366,12 @@ Module modFunctions
         host_new = (New Uri(url_new)).AbsolutePath
         If host_new = host_origin Then Return False
 
-        Process.Start(url_new)
+        Try
+            Process.Start(url_new)
+        Catch ex As System.ComponentModel.Win32Exception
+            ' Mono cannot open a URL by itself: xdg-open hands it to the user's browser.
+            Process.Start("xdg-open", url_new)
+        End Try
         Return True
 
     End Function
@@ -1475,7 +1480,11 @@ Module modFunctions
                 If MessageBox.Show("Impossible de faire la mise à jour à partir de cette version." & vbCrLf & vbCrLf & "Voulez vous télécharger et reinstaller la nouvelle version de lorriren maintenant (recommandé)?", "Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = DialogResult.No Then
                     applicationEnd("SHOULD_UPDATE")
                 End If
-                Process.Start(latestClientConf.download_link)
+                Try
+                    Process.Start(latestClientConf.download_link)
+                Catch ex As System.ComponentModel.Win32Exception
+                    Process.Start("xdg-open", latestClientConf.download_link)
+                End Try
                 applicationEnd("DOWNLOADING")
             Else
                 Try
