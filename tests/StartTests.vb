@@ -29,6 +29,31 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub Tray_menu_opens_on_a_left_click_after_a_restore_by_double_click()
+        Program.Start()
+        Dim icon As NotifyIcon = MDIParent1.NotifyIcon1
+        ' what the tray window hands its NotifyIcon for a press, a release and a double click
+        Dim raise = Sub(name As String, args As EventArgs)
+                        GetType(NotifyIcon).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(icon, {args})
+                    End Sub
+        Dim click As New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)
+        For cycle As Integer = 1 To 2
+            MDIParent1.TSMNotifyIcon.PerformClick()
+            Assert.True(icon.Visible)
+            raise("OnMouseDown", click)
+            raise("OnMouseUp", click)
+            Assert.True(MDIParent1.CTMNotifyIcon.Visible, "cycle " & cycle)
+            ' the double click: the menu of its first click is closed and the window comes back
+            raise("OnMouseDown", click)
+            raise("OnDoubleClick", EventArgs.Empty)
+            raise("OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
+            raise("OnMouseUp", click)
+            Assert.False(MDIParent1.CTMNotifyIcon.Visible)
+            Assert.True(MDIParent1.Visible)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub Without_drt_ini_the_start_shows_its_error_and_ends()
         Dim folder As String = Path.Combine(Path.GetTempPath(), "lorriren_ec1260")
         If Directory.Exists(folder) Then Directory.Delete(folder, True)

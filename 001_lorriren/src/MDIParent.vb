@@ -370,6 +370,13 @@ Public Class MDIParent
         End If
     End Sub
 
+    Private Sub NotifyIcon1_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles NotifyIcon1.MouseDown
+        ' Mono's NotifyIcon keeps the flag of its last double click, and raises no MouseClick while it
+        ' is set: a new press clears it, so a later left click opens the tray menu again.
+        Dim fi = GetType(NotifyIcon).GetField("double_click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        If fi IsNot Nothing Then fi.SetValue(NotifyIcon1, False)
+    End Sub
+
     Private Sub NotifyIcon1_MouseDoubleClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles NotifyIcon1.MouseDoubleClick
         Visible = True
         ' A left double click first raises MouseClick, which opens the tray menu, so that menu is

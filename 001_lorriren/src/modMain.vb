@@ -149,6 +149,11 @@ Public Module modMain
     Public Sub applicationEnd(ByVal reason As String)
         Debug.WriteLine("applicationEnd: " & reason)
         If MDIParent1 IsNot Nothing Then MDIParent1.NotifyIcon1.Visible = False
+        ' The open windows are disposed while Mono's X11 side still runs. Left to the finalizers at
+        ' the end of the process, a closed dialog lays out its owner window on the closed connection.
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            f.Dispose()
+        Next
         End
     End Sub
 
