@@ -1480,11 +1480,7 @@ Module modFunctions
                 If MessageBox.Show("Impossible de faire la mise à jour à partir de cette version." & vbCrLf & vbCrLf & "Voulez vous télécharger et reinstaller la nouvelle version de lorriren maintenant (recommandé)?", "Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = DialogResult.No Then
                     applicationEnd("SHOULD_UPDATE")
                 End If
-                Try
-                    Process.Start(latestClientConf.download_link)
-                Catch ex As System.ComponentModel.Win32Exception
-                    Process.Start("xdg-open", latestClientConf.download_link)
-                End Try
+                open_New_Window("about:blank", latestClientConf.download_link)
                 applicationEnd("DOWNLOADING")
             Else
                 Try
