@@ -91,9 +91,11 @@ Public Class Channel
         End Get
         Set(ByVal value As Boolean)
             _active = value
-            _tabPage.btnUsers.Enabled = value
-            _tabPage.btnClose.Enabled = value
-            _tabPage.btnInOut.Enabled = value
+            If Not _tabPage Is Nothing Then
+                _tabPage.btnUsers.Enabled = value
+                _tabPage.btnClose.Enabled = value
+                _tabPage.btnInOut.Enabled = value
+            End If
         End Set
     End Property
 
@@ -276,8 +278,8 @@ Public Class Channel
     End Property
 
     Public Sub Users_add(ByVal UserName As String)
-        ' The duplicate check looks up the name with any "@" removed.
-        If users.IndexOf(UserName.Replace("@", "")) = -1 Then
+        ' The duplicate check looks up the name as given and with any "@" removed.
+        If users.IndexOf(UserName.Replace("@", "")) = -1 And users.IndexOf(UserName) = -1 Then
             StringList_insertTri(users, UserName)
             If userList_received Then
                 _nbUsers = users.Count
@@ -413,6 +415,7 @@ Public Class Channel
         End Get
         Set(ByVal value As Boolean)
             _show_InOut = value
+            If _tabPage Is Nothing Then Exit Property
             _tabPage.btnInOut.Checked = value
             If value Then
                 _tabPage.btnInOut.ToolTipText = "Ne plus afficher les messages d'entrées/sorties"
