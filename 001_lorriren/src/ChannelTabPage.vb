@@ -192,15 +192,15 @@ Public Class ChannelTabPage
     Public Sub addHTML(ByVal HTML As String, Optional ByVal do_scroll As Boolean = True)
         Dim earlyHeight As Integer
 
-        _wbMessage.Document.Body.InnerHtml += HTML
         earlyHeight = _wbMessage.Document.Body.ScrollRectangle.Height
+        _wbMessage.Document.Body.InnerHtml += HTML
         If do_scroll = True Then
             ' Scrolls only when the view is already near the bottom. For example, ScrollTop 900 +
             ' visible 300 + 75 = 1275 > 1250 total, so it scrolls; at ScrollTop 500 the sum is
-            ' 875, so the reader's position is kept. earlyHeight is read after the append, so it
-            ' includes the new message.
+            ' 875, so the reader's position is kept. earlyHeight is read before the append, so it
+            ' excludes the new message.
             If _wbMessage.Document.Body.ScrollTop + _wbMessage.Document.Body.OffsetRectangle.Height + 75 > earlyHeight Then  'avoid automatic scroll if user have scrolled the page
-                _wbMessage.Document.Body.ScrollTop = earlyHeight
+                _wbMessage.Document.Body.ScrollTop = _wbMessage.Document.Body.ScrollRectangle.Height
             End If
         End If
     End Sub
