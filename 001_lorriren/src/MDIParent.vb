@@ -521,9 +521,10 @@ Public Class MDIParent
             Exit Sub
         End If
 
-        ' Six inverting calls at 600 ms give three on/off flashes in about 3.6 seconds. Because
-        ' the count is even, the caption ends in its starting state.
-        flashwindow_remaining = 6
+        ' Six inverting calls at 600 ms give three on/off flashes in about 3.6 seconds. An odd
+        ' count left from an earlier flash adds one call, so the total stays even and the
+        ' caption ends in its starting state.
+        flashwindow_remaining = 6 + (flashwindow_remaining Mod 2)
         TimerFlashWindow.Interval = 600
         TimerFlashWindow.Enabled = True
     End Sub
