@@ -14,14 +14,14 @@ Public Class MyLabel
         Dim breaklimit As Integer
         For Each part As String In parts
             ' Each word is one point smaller than the one before: the first is 10pt, the second
-            ' 9pt, the third 8pt.
-            Dim f As New Font(Me.Font.FontFamily, 10 - (partnum * 1))
+            ' 9pt, the third 8pt, and no word goes below 1pt.
+            Dim f As New Font(Me.Font.FontFamily, Math.Max(1, 10 - (partnum * 1)))
             For nr As Integer = 0 To part.Length - 1
                 If (xpos + e.Graphics.MeasureString(part.Substring(0, nr), f).Width) > Me.Width Then
                     ' breaklimit is shared by all words in this paint, so only the first word that
                     ' overflows is broken.
                     If breaklimit = 0 Then
-                        part = part.Substring(0, nr - 1) & "" & vbNewLine & part.Substring(nr)
+                        part = part.Substring(0, Math.Max(0, nr - 1)) & "" & vbNewLine & part.Substring(Math.Max(0, nr - 1))
                         breaklimit += 1
                         Exit For
                     End If
@@ -32,6 +32,7 @@ Public Class MyLabel
             ' The next word starts where this one ends.
             xpos += e.Graphics.MeasureString(part, f).Width
             ypos = Math.Max(ypos, e.Graphics.MeasureString(part, f).Height)
+            f.Dispose()
             currentBrush += 1
             If currentBrush >= brushlist.Length Then
                 currentBrush = 0
@@ -39,7 +40,12 @@ Public Class MyLabel
             partnum += 1
         Next
 
-        Me.Font = New Font(Me.Font.FontFamily, 9)
+        Dim nf As New Font(Me.Font.FontFamily, 9)
+        If nf.Equals(Me.Font) Then
+            nf.Dispose()
+        Else
+            Me.Font = nf
+        End If
     End Sub
 
 
