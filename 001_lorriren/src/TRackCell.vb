@@ -37,7 +37,7 @@ Public Class TRackCell
             cellStyle.width = value.Width
             If Not element Is Nothing Then
                 Try
-                    element.Style = cellStyle.toHTML
+                    element.Style = cellStyle.toHTML & "BORDER: " & lineStyle.ToString() & ";"
                 Catch ex As Exception
 
                 End Try
