@@ -769,8 +769,8 @@ Public Class Tboard
             .position = "absolute"
             ' The floating tile is offset by a third of its size so the pointer sits inside it.
             ' Example: a 36-pixel tile at pointer (200, 150) is placed at left 188, top 138.
-            .left = posX - CInt(.height / 3)
-            .top = posY - CInt(.width / 3)
+            .left = posX - CInt(.width / 3)
+            .top = posY - CInt(.height / 3)
             .textAlign = "center"
             .cursor = "hand"
             .fontsize = Me._gridCellStyle.fontsize
@@ -1218,7 +1218,7 @@ evalTotalPoint:
             'search backward
             y = m.y - 1
 
-            While y > 0 AndAlso grid(x, y).isused
+            While y >= 0 AndAlso grid(x, y).isused
                 'loop backword the word
                 m.word = grid(x, y).letter & m.word
                 m.point += letterValue(grid(x, y).letter)
@@ -1243,7 +1243,7 @@ evalTotalPoint:
             'search backward
             x = m.x - 1
 
-            While x > 0 AndAlso grid(x, y).isused
+            While x >= 0 AndAlso grid(x, y).isused
                 'loop backword the word
                 m.word = grid(x, y).letter & m.word
                 m.point += letterValue(grid(x, y).letter)
