@@ -401,8 +401,8 @@ Public Class TboardExchange
             .height = srcElement.element.OffsetRectangle.Height
             .width = srcElement.element.OffsetRectangle.Width
             .position = "absolute"
-            .left = posX - Convert.ToInt32(.height / 3)
-            .top = posY - Convert.ToInt32(.width / 3)
+            .left = posX - Convert.ToInt32(.width / 3)
+            .top = posY - Convert.ToInt32(.height / 3)
             .textAlign = "center"
             .cursor = "hand"
             .fontsize = _gridCellStyle.fontsize
