@@ -31,9 +31,9 @@ Public Class clsHTTP_request
         Try
             result = ModHTTP_request.Post_request(_url, _data, "", Nothing, 0, 30000, "", "")
         Catch ex As Exception
-            ' Clears result before rethrowing so no earlier value survives a failed request.
+            ' Clears result and keeps the exception so no earlier value survives a failed request.
             result = ""
-            Throw ex
+            result_exception = ex
         End Try
     End Sub
 
@@ -42,7 +42,7 @@ Public Class clsHTTP_request
             result = ModHTTP_request.Get_request(_url, "", Nothing, 0, 30000, "", "")
         Catch ex As Exception
             result = ""
-            Throw ex
+            result_exception = ex
         End Try
     End Sub
 
@@ -50,8 +50,8 @@ Public Class clsHTTP_request
         Try
             result_image = ModHTTP_request.Image_request(_url)
         Catch ex As Exception
-            ' Unlike the POST and GET wrappers, a failed image request is not rethrown and leaves
-            ' result_image as Nothing.
+            ' Unlike the POST and GET wrappers, a failed image request does not keep its exception
+            ' and leaves result_image as Nothing.
             result_image = Nothing
         End Try
 
