@@ -33,12 +33,15 @@ Public Class clsMessageBox
     Private Sub timer1_Tick(sender As Object, e As EventArgs) Handles timer1.Tick
         If Me.remaining_time > 0 Then
             Me.remaining_time -= 1
-            ' Only the tick that reaches zero shows the box. Later ticks find remaining_time at 0
-            ' and do nothing.
+            ' Only the tick that reaches zero shows the box. The countdown then starts again on a
+            ' fresh timer that the next show enables.
             If Me.remaining_time = 0 Then
                 ' Stopped first because MessageBox.Show blocks until the box is closed.
                 Me.timer1.Enabled = False
                 Me.timer1.Dispose()
+                Me.timer1 = New System.Windows.Forms.Timer
+                Me.timer1.Interval = 10
+                Me.remaining_time = 5
                 ' With no owner or no text, the request is dropped silently.
                 If Not Me._owner Is Nothing AndAlso Not Me._text Is Nothing Then
                     ' _type_call picks the MessageBox.Show overload. Each show overload sets 0 to
