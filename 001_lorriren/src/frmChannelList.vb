@@ -3,8 +3,10 @@ Option Compare Text
 Public Class frmChannelList
 
     Private Sub frmChannelList_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        Me.Hide()
-        e.Cancel = True
+        If e.CloseReason = CloseReason.UserClosing Then
+            Me.Hide()
+            e.Cancel = True
+        End If
     End Sub
 
     Private Sub frmChannelList_Load(sender As Object, e As EventArgs) Handles MyBase.Load
