@@ -52,6 +52,8 @@ Public Class frmChat
                 destName = Me.cmbDestinataire.Text
                 If destName = "" Then
                     GameHistory_addMessage("Aucun destinataire pour ce message" & vbNewLine, Color.Red, "")
+                    If message_sent_inDelay > 0 Then message_sent_inDelay -= 1
+                    TxtMessage.Text = text & TxtMessage.Text
                     Return False
                 End If
                 destName = destName.Trim
