@@ -74,7 +74,7 @@ Public Class frmDuplicCreate
         str = "DCREATE"
 
         ' ajoute le nombre minimum de joueurs souhaites
-        str = str + " " + txtMinUser.Text.Trim
+        str = str + " " + CStr(CInt(Val(txtMinUser.Text.Trim)))
 
         ' on ajoute le temps par coup voulu
         local_timelimit = CInt(cbxTimeLimit.SelectedItem.ToString.Split(" "c)(0))
