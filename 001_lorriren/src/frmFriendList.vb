@@ -6,10 +6,12 @@ Public Class frmFriendList
     End Sub
 
     Private Sub frmFriendList_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is always cancelled, so the form is only ever hidden and the same instance, with
+        ' Closing by the user is cancelled, so the form is only hidden and the same instance, with
         ' its grid, stays available for status updates and reuse.
-        e.Cancel = True
-        Me.Hide()
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
     End Sub
 
     Private Sub frmFriendList_Load(sender As Object, e As EventArgs) Handles Me.Load
