@@ -34,7 +34,7 @@ Public Class frmGameCreate
             e.DrawBackground()
             e.DrawFocusRectangle()
 
-            If e.State = DrawItemState.Selected OrElse e.State = DrawItemState.ComboBoxEdit Then
+            If (e.State And DrawItemState.Selected) = DrawItemState.Selected OrElse (e.State And DrawItemState.ComboBoxEdit) = DrawItemState.ComboBoxEdit Then
                 txt = Brushes.White
             Else
                 txt = Brushes.Black
@@ -54,8 +54,10 @@ Public Class frmGameCreate
             Else
                 Dim clr As Color = Color.Red
 
-                e.Graphics.DrawRectangle(New Pen(clr), rec_img)
-                e.Graphics.FillRectangle(New SolidBrush(clr), rec_img)
+                Using p As New Pen(clr), b As New SolidBrush(clr)
+                    e.Graphics.DrawRectangle(p, rec_img)
+                    e.Graphics.FillRectangle(b, rec_img)
+                End Using
 
             End If
         End If
