@@ -80,6 +80,16 @@ Public Class frmGameCreate_old
 
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
 
+        If Not IsNumeric(txtMinPM.Text) Then
+            MessageBox.Show("Veuillez corriger le PM minimum des adversaires")
+            Exit Sub
+        End If
+
+        If Not IsNumeric(txtMaxPM.Text) Then
+            MessageBox.Show("Veuillez corriger le PM maximum des adversaires")
+            Exit Sub
+        End If
+
         If CInt(txtMinPM.Text) < 0 Then
             MessageBox.Show("Veuillez corriger le PM minimum des adversaires")
             Exit Sub
