@@ -67,12 +67,14 @@ Public Class frmGameCreate_old2
         Dim command As String
         Dim tmpstring As String
         Dim value As Integer
+        Dim minPM As Integer
+        Dim maxPM As Integer
 
-        If CInt(txtMinPM.Text) < 0 Then
+        If Not Integer.TryParse(txtMinPM.Text, minPM) OrElse minPM < 0 Then
             MessageBox.Show("Veuillez corriger le PM minimum des adversaires")
             Exit Sub
         End If
-        If CInt(txtMaxPM.Text) > 9999 Then
+        If Not Integer.TryParse(txtMaxPM.Text, maxPM) OrElse maxPM > 9999 Then
             MessageBox.Show("Veuillez corriger le PM maximum des adversaires")
             Exit Sub
         End If
