@@ -167,7 +167,7 @@ Public Class frmGameInvite
 
 
         cmdcode = "GINVITE"
-        cmdcode = cmdcode & " " & Nick_V1(txtPseudo.Text)
+        cmdcode = cmdcode & " " & Nick_V1(tmp_pseudo)
 
         If game_type = GameTypeEnum.G_CLASSIC Then
             cmdcode = cmdcode & " " & "C"
