@@ -1,6 +1,8 @@
 Public Class frmHelp
     Private loaded As Boolean
     Private help_url As String
+    Private clicked_url As String
+    Private clicked_result As Boolean
     Public Sub New()
 
         ' Cet appel est requis par le concepteur.
@@ -46,8 +48,10 @@ Public Class frmHelp
 
         ' Closing is cancelled and the form is hidden instead, so the instance and its loaded page
         ' stay ready for the next loadHelp call.
-        e.Cancel = True
-        Me.Hide()
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
 
     End Sub
 
@@ -73,7 +77,10 @@ Public Class frmHelp
 
     Private Sub wbHelp_Navigating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserNavigatingEventArgs) Handles wbHelp.Navigating
         ' When open_New_Window returns True, the embedded browser stays on the help page.
-        If open_New_Window(help_url, e.Url.ToString()) Then
+        If clicked_url IsNot Nothing AndAlso clicked_url = e.Url.AbsoluteUri Then
+            clicked_url = Nothing
+            e.Cancel = clicked_result
+        ElseIf open_New_Window(help_url, e.Url.ToString()) Then
             e.Cancel = True
         End If
     End Sub
@@ -87,7 +94,8 @@ Public Class frmHelp
         Dim url As String
         ' The href is read from the focused element, which is the link being clicked.
         url = wbHelp.Document.ActiveElement.GetAttribute("href")
-        open_New_Window(help_url, url)
+        clicked_url = (New Uri(url)).AbsoluteUri
+        clicked_result = open_New_Window(help_url, url)
     End Sub
 
 
