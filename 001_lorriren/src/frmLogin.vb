@@ -122,7 +122,7 @@ Public Class frmLogin
     End Sub
 
     Private Sub txtUsername_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUsername.KeyPress
-        If Asc(e.KeyChar) = Keys.Enter Then
+        If Asc(e.KeyChar) = Keys.Enter AndAlso Not current_user.connecting Then
             StartConnexion()
         End If
     End Sub
@@ -132,7 +132,7 @@ Public Class frmLogin
     End Sub
 
     Private Sub txtPassword_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPassword.KeyPress
-        If Asc(e.KeyChar) = Keys.Enter Then
+        If Asc(e.KeyChar) = Keys.Enter AndAlso Not current_user.connecting Then
             StartConnexion()
         End If
     End Sub
