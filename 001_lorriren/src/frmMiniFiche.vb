@@ -77,7 +77,7 @@ Public Class frmMiniFiche
         WbMiniFiche.Document.Body.InnerHtml = "<img width=30px height=30px src='" + Application.StartupPath + "\images\loading_2.gif'>"
         ' The nickname goes after "&". For a nickname of Bob the URL ends "...&log=Bob", so
         ' miniFichePage must already carry a query string.
-        Dim mini_url As String = webConf.serv_url + webConf.miniFichePage + "&log=" + pseudo
+        Dim mini_url As String = webConf.serv_url + webConf.miniFichePage + "&log=" + Uri.EscapeDataString(pseudo)
         Dim clsHttp As New clsHTTP_request(mini_url)
         clsHttp.method = "GET"
         clsHttp.runAsBackgroundWorker = True
