@@ -12,8 +12,8 @@ Public Class frmMotd
         ' The reset navigation to about:blank also completes. Only a real page shows the form.
         If e.Url.ToString <> "about:blank" Then Me.Visible = True
 
-        ' Links are hooked only on the first completed page, and loaded is never reset.
-        If loaded = False Then
+        ' Links are hooked on each completed top-level page other than about:blank.
+        If e.Url.Equals(wbMotd.Url) AndAlso e.Url.ToString <> "about:blank" Then
             loaded = True
             Dim allLinks As HtmlElementCollection = wbMotd.Document.Links
             For Each item As HtmlElement In allLinks
@@ -28,11 +28,13 @@ Public Class frmMotd
     Dim loaded As Boolean
 
     Private Sub frmMotd_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is cancelled so the form instance survives for later loadUrl calls. Clearing the
+        ' Closing by the user is cancelled so the form instance survives for later loadUrl calls. Clearing the
         ' page stops it from staying loaded while hidden.
-        e.Cancel = True
-        Me.Hide()
-        wbMotd.Navigate("about:blank")
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+            wbMotd.Navigate("about:blank")
+        End If
     End Sub
 
     Private Sub frmMotd_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
