@@ -91,17 +91,19 @@ Public Class frmParamGrid
             e.DrawBackground()
             e.DrawFocusRectangle()
 
-            ' Only an exact Selected or ComboBoxEdit state gets white text; combined flags such as
-            ' Selected with Focus get black.
-            If e.State = DrawItemState.Selected OrElse _
+            ' A Selected state, also combined with other flags such as Focus, or an exact ComboBoxEdit
+            ' state gets white text.
+            If (e.State And DrawItemState.Selected) = DrawItemState.Selected OrElse _
                e.State = DrawItemState.ComboBoxEdit Then
                 stringBrush = Brushes.White
             Else
                 stringBrush = Brushes.Black
             End If
 
-            e.Graphics.DrawRectangle(New Pen(FoundColor), BoxRect)
-            e.Graphics.FillRectangle(New SolidBrush(FoundColor), BoxRect)
+            Using p As New Pen(FoundColor), b As New SolidBrush(FoundColor)
+                e.Graphics.DrawRectangle(p, BoxRect)
+                e.Graphics.FillRectangle(b, BoxRect)
+            End Using
             BoxRect.Inflate(1, 1)    'needed to compensate the -1 from the pen width
             e.Graphics.DrawRectangle(Pens.Black, BoxRect)
             ' Text starts 5 pixels past the swatch and is centred vertically: 23-pixel bounds and
@@ -167,15 +169,17 @@ Public Class frmParamGrid
             e.DrawBackground()
             e.DrawFocusRectangle()
 
-            If e.State = DrawItemState.Selected OrElse _
+            If (e.State And DrawItemState.Selected) = DrawItemState.Selected OrElse _
                e.State = DrawItemState.ComboBoxEdit Then
                 stringBrush = Brushes.White
             Else
                 stringBrush = Brushes.Black
             End If
 
-            e.Graphics.DrawRectangle(New Pen(FoundColor), BoxRect)
-            e.Graphics.FillRectangle(New SolidBrush(FoundColor), BoxRect)
+            Using p As New Pen(FoundColor), b As New SolidBrush(FoundColor)
+                e.Graphics.DrawRectangle(p, BoxRect)
+                e.Graphics.FillRectangle(b, BoxRect)
+            End Using
             BoxRect.Inflate(1, 1)    'needed to compensate the -1 from the pen width
             e.Graphics.DrawRectangle(Pens.Black, BoxRect)
             e.Graphics.DrawString(FoundColor.Name, CType(sender, ComboBox).Font, stringBrush, e.Bounds.Height + 5, (e.Bounds.Height - CType(sender, ComboBox).Font.Height) \ 2 + e.Bounds.Top)
@@ -199,6 +203,8 @@ Public Class frmParamGrid
         cmbGridBordercolor.SelectedItem = Color.SeaGreen
 
         ' Reset returns to the size at opening, not to a fixed default.
+        HSBGridWidth.Value = original_GridWidth
+        HSBGridHeight.Value = original_GridHeight
         frmMain1.Width = original_GridWidth
         frmMain1.Height = original_GridHeight
 
