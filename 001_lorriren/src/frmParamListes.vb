@@ -30,7 +30,7 @@ Public Class frmParamListes
             pseudo = pseudo & Chr(r.Next(97, 112))
         Next
         Dim status As String
-        If r.Next(0, 1) = 0 Then
+        If r.Next(0, 2) = 0 Then
             status = "Membre"
         Else
             status = ""
@@ -212,14 +212,16 @@ Public Class frmParamListes
             e.DrawBackground()
             e.DrawFocusRectangle()
 
-            If (e.State = DrawItemState.Selected OrElse e.State = DrawItemState.ComboBoxEdit) Then
+            If ((e.State And DrawItemState.Selected) = DrawItemState.Selected OrElse e.State = DrawItemState.ComboBoxEdit) Then
                 rectBrush = Brushes.White
             Else
                 rectBrush = Brushes.Black
             End If
 
-            e.Graphics.DrawRectangle(New Pen(selectedColor), rect)
-            e.Graphics.FillRectangle(New SolidBrush(selectedColor), rect)
+            Using swatchPen As New Pen(selectedColor), swatchBrush As New SolidBrush(selectedColor)
+                e.Graphics.DrawRectangle(swatchPen, rect)
+                e.Graphics.FillRectangle(swatchBrush, rect)
+            End Using
             rect.Inflate(1, 1)
             e.Graphics.DrawRectangle(Pens.Black, rect)
 
@@ -254,15 +256,17 @@ Public Class frmParamListes
             e.DrawBackground()
             e.DrawFocusRectangle()
 
-            If (e.State = DrawItemState.Selected OrElse e.State = DrawItemState.ComboBoxEdit) Then
+            If ((e.State And DrawItemState.Selected) = DrawItemState.Selected OrElse e.State = DrawItemState.ComboBoxEdit) Then
                 rectBrush = Brushes.White
             Else
                 ' Unselected entries show each colour name in its own colour.
                 rectBrush = New SolidBrush(selectedColor)
             End If
 
-            e.Graphics.DrawRectangle(New Pen(selectedColor), rect)
-            e.Graphics.FillRectangle(New SolidBrush(selectedColor), rect)
+            Using swatchPen As New Pen(selectedColor), swatchBrush As New SolidBrush(selectedColor)
+                e.Graphics.DrawRectangle(swatchPen, rect)
+                e.Graphics.FillRectangle(swatchBrush, rect)
+            End Using
             rect.Inflate(1, 1)
             e.Graphics.DrawRectangle(Pens.Black, rect)
 
@@ -304,7 +308,7 @@ Public Class frmParamListes
             e.DrawBackground()
             e.DrawFocusRectangle()
 
-            If (e.State = DrawItemState.Selected OrElse e.State = DrawItemState.ComboBoxEdit) Then
+            If (e.State And DrawItemState.Selected) = DrawItemState.Selected Then
                 rectBrush = Brushes.White
             Else
                 rectBrush = Brushes.Black
@@ -314,9 +318,10 @@ Public Class frmParamListes
             Dim fam As Font = New Font(selectedFontFamily, DirectCast(sender, ComboBox).Font.Size)
             Me.font_spacing = fam.Height
             e.Graphics.DrawString(selectedFontFamily, _
-                                  fam, Brushes.Black, _
+                                  fam, rectBrush, _
                                   5, _
                                   (e.Bounds.Height - fam.Height) \ 2 + e.Bounds.Top)
+            fam.Dispose()
 
         End If
 
