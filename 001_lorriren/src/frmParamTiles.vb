@@ -84,15 +84,16 @@ Public Class frmParamTiles
         e.DrawBackground()
         e.DrawFocusRectangle()
 
-        If e.State = DrawItemState.Selected OrElse e.State = DrawItemState.ComboBoxEdit Then
+        If (e.State And DrawItemState.Selected) = DrawItemState.Selected Then
             textBrush = Brushes.White
         Else
             textBrush = Brushes.Black
         End If
 
-        Dim my_font As New Drawing.Font(originalFontName, cb.Font.Size)
-        ' Centres text vertically, e.g. item height 20 and font height 14 gives Top + 3.
-        e.Graphics.DrawString(originalFontName, my_font, Brushes.Black, 5, (e.Bounds.Height - my_font.Height) \ 2 + e.Bounds.Top)
+        Using my_font As New Drawing.Font(originalFontName, cb.Font.Size)
+            ' Centres text vertically, e.g. item height 20 and font height 14 gives Top + 3.
+            e.Graphics.DrawString(originalFontName, my_font, textBrush, 5, (e.Bounds.Height - my_font.Height) \ 2 + e.Bounds.Top)
+        End Using
     End Sub
 
     Private Sub btnApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApply.Click
@@ -156,6 +157,7 @@ Public Class frmParamTiles
         End Try
         frmMain1.board.Tiles_setTextFamily(family)
         Call frmMain1.board.setGridTextFamily(family)
+        Call frmExchange1.board.Tiles_setTextFamily(family)
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
