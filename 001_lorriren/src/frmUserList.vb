@@ -58,6 +58,7 @@ Public Class frmUserList
 
         ' Index 0 makes the sort handler return early, and the name sort is applied just below.
         cmbSort.SelectedIndex = 0
+        sorted_colIndex = 0
 
         ' Sorting after the row count is set is fine because the values are only read when the
         ' grid repaints.
@@ -96,13 +97,14 @@ Public Class frmUserList
             End If
             ' Within one bucket, the sub-index only moves forward, so grid rows and bucket entries
             ' must both be sorted by upper-cased name for this merge walk to work.
-            While current_subIndex <= userList(current_letterIndex).Count - 1 AndAlso userList(current_letterIndex)(current_subIndex).name.ToUpper < last_pseudo
+            While userList(current_letterIndex) IsNot Nothing AndAlso current_subIndex <= userList(current_letterIndex).Count - 1 AndAlso userList(current_letterIndex)(current_subIndex).name.ToUpper < last_pseudo
                 current_subIndex += 1
             End While
             ' Si on ne trouve pas le pseudo dans la liste : l'utilisateur n'est donc plus connecté. On le supprime de la grille
-            If current_subIndex > userList(current_letterIndex).Count - 1 OrElse userList(current_letterIndex)(current_subIndex).name.ToUpper > last_pseudo Then
+            If userList(current_letterIndex) Is Nothing OrElse current_subIndex > userList(current_letterIndex).Count - 1 OrElse userList(current_letterIndex)(current_subIndex).name.ToUpper > last_pseudo Then
                 ' The index is not advanced after a removal because the next row shifts into this
                 ' position.
+                If index < userListTmp.Count Then userListTmp.RemoveAt(index)
                 Me.gridUserList.Rows.RemoveAt(index)
             Else
                 index += 1
@@ -121,8 +123,8 @@ Public Class frmUserList
                     While index <= gridUserList.RowCount - 1 AndAlso gridUserList(0, index).Value.ToString.ToUpper < userList(letterIndex)(uList_index).name.ToUpper
                         index += 1
                     End While
-                    last_pseudo = gridUserList(0, index).Value.ToString.ToUpper
-                    If userList(letterIndex)(uList_index).name.ToUpper < last_pseudo Then
+                    If index <= gridUserList.RowCount - 1 Then last_pseudo = gridUserList(0, index).Value.ToString.ToUpper Else last_pseudo = ""
+                    If index > gridUserList.RowCount - 1 OrElse userList(letterIndex)(uList_index).name.ToUpper < last_pseudo Then
                         ' An empty row is inserted first and then filled, so the new name keeps
                         ' the grid in sorted order.
                         gridUserList.Rows.Insert(index, New Object() {})
@@ -327,7 +329,7 @@ Public Class frmUserList
             ' A prefix match, ignoring case, picks the first player in the current sort order. For
             ' example, "bo" selects "Bob".
             If userListTmp(row_index).name.ToLower.IndexOf(txtPseudoSearch.Text.ToLower.Trim) = 0 Then
-                If row_index > gridUserList.Rows.Count Then Exit Sub
+                If row_index >= gridUserList.Rows.Count Then Exit Sub
                 gridUserList.Rows(row_index).Selected = True
                 gridUserList.FirstDisplayedScrollingRowIndex = row_index
                 Exit Sub
