@@ -18,12 +18,14 @@ Public Class frmViewProfile
     End Sub
 
     ''' <summary>
-    ''' Closing only hides the form, so this one instance and its loaded browser are kept for the
+    ''' Closing by the user only hides the form, so this one instance and its loaded browser are kept for the
     ''' next profile.
     ''' </summary>
     Private Sub frmViewProfile_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Me.Hide()
-        e.Cancel = True
+        If e.CloseReason = CloseReason.UserClosing Then
+            Me.Hide()
+            e.Cancel = True
+        End If
     End Sub
 
     Private Sub frmViewProfile_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
