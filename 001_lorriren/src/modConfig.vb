@@ -142,6 +142,7 @@ Module modConfig
                     End If
                 End If
             End While
+            ir.Close()
 
         End If
 
