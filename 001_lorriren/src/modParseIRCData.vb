@@ -86,21 +86,20 @@ Module modParseIRCData
                 ircLine = ircLine.Trim(Chr(8)).Trim(vbNullChar)
 
                 If ircLine <> "" Then
-                    ' The leading colon of the prefix must be removed first. Otherwise
-                    ' IndexOf(":") at the next step would find it and treat the whole line as free
-                    ' text.
+                    ' The leading colon of the prefix must be removed first, so that the prefix is
+                    ' kept without it in the parameters.
                     If ircLine(0) = ":" Then
                         ircLine = ircLine.Substring(1)
                     End If
 
                     irc_data = ""
-                    ' Everything after the first colon is the free text (irc_data), and the part
+                    ' Everything after the first " :" is the free text (irc_data), and the part
                     ' before it holds the space-separated parameters. Example: "nick!u@h PRIVMSG
                     ' #c :hi: there" gives ircLine "nick!u@h PRIVMSG #c" and irc_data "hi: there".
-                    j = ircLine.IndexOf(":"c)
+                    j = ircLine.IndexOf(" :")
 
                     If j <> -1 Then
-                        irc_data = ircLine.Substring(j + 1)
+                        irc_data = ircLine.Substring(j + 2)
                         ircLine = ircLine.Substring(0, j)
                     End If
 
@@ -131,6 +130,8 @@ Module modParseIRCData
 
                         If j > 0 Then
                             u_name = irc_params(0).Substring(0, j)
+                        Else
+                            u_name = ""
                         End If
 
                         If irc_params.Length >= 2 Then
@@ -452,12 +453,12 @@ Module modParseIRCData
                                             chan_id = get_free_channelIndex()
                                         End If
 
-                                        ' When no slot is free, the join is undone at once. Exit
-                                        ' Sub also stops processing the rest of this chunk.
+                                        ' When no slot is free, the join is undone at once and
+                                        ' parsing goes on with the next line of this chunk.
                                         If chan_id = -1 Then
                                             Msend("PART " & irc_data & ControlChars.CrLf)
                                             GameHistory_addMessage("ERR: Limite de salons atteinte" & vbNewLine, Color.Red, "b")
-                                            Exit Sub
+                                            Exit Select
                                         End If
 
                                         ' An existing Channel in the slot is reused along with its
