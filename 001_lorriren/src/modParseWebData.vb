@@ -24,7 +24,7 @@ Module modParseWebData
             start = data.IndexOf(delStart)
             _end = data.IndexOf(delEnd)
             Dim currentCMD As String
-            While (_end > start)
+            While (start >= 0 AndAlso _end > start)
                 currentCMD = data.Substring(start, _end - start + delEnd.Length)
                 parseWebCMD(currentCMD.Substring(delStart.Length, currentCMD.Length - delStart.Length - delEnd.Length))
 
