@@ -57,8 +57,8 @@ Public Class objectStyle
             HTML += "font-family:" & fontfamily.Name & ";"
         End If
         If Not fontsize = empty_int Then
-            ' Font size is written without a unit.
-            HTML += "font-size:" & fontsize & ";"
+            ' Font size is written in pixels.
+            HTML += "font-size:" & fontsize & "px;"
         End If
         Return HTML
     End Function
