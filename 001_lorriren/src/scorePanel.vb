@@ -291,6 +291,7 @@ Public Class scorePanel
             ' Measured with a trailing space to leave a gap between name and PM.
             namesz = CInt(g.MeasureString(namefiltered & " ", lblPlayersName(index).lbl.Font).Width)
             pmsz = CInt(g.MeasureString(sPM & " ", _lblPlayersPM(index).lbl.Font).Width)
+            g.Dispose()
             ' Name and PM go on one line only when both widths plus an 11-pixel margin fit the
             ' current width of the name panel; otherwise the PM wraps to the second line.
             If namesz + pmsz + 11 < tlpNameInfo(index).Width Then
