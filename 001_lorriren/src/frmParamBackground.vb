@@ -34,14 +34,16 @@ Public Class frmParamBackground
             BoxRect = New Rectangle(2, e.Bounds.Top + 2, e.Bounds.Height, e.Bounds.Height - 5)
             Dim stringBrush As Brush = Brushes.White
 
-            If e.State = DrawItemState.Selected OrElse _
+            If (e.State And DrawItemState.Selected) = DrawItemState.Selected OrElse _
                e.State = DrawItemState.ComboBoxEdit Then
                 stringBrush = Brushes.White
             Else
                 stringBrush = Brushes.Black
             End If
 
-            e.Graphics.FillRectangle(New SolidBrush(FoundColor), BoxRect)
+            Using b As New SolidBrush(FoundColor)
+                e.Graphics.FillRectangle(b, BoxRect)
+            End Using
             BoxRect.Inflate(1, 1)    'needed to compensate the -1 from the pen width
             e.Graphics.DrawRectangle(Pens.Black, BoxRect)
             e.Graphics.DrawString(FoundColor.Name, CType(sender, ComboBox).Font, stringBrush, e.Bounds.Height + 5, (e.Bounds.Height - CType(sender, ComboBox).Font.Height) \ 2 + e.Bounds.Top)
