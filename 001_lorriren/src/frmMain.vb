@@ -482,12 +482,12 @@ Public Class frmMain
             If format(i) = "u" Then buff = "<u>" & buff & "</u>"
         Next
 
+        max_scroll = WbGameHistory.Document.Body.ScrollRectangle.Height
         WbGameHistory.Document.Body.InnerHtml = WbGameHistory.Document.Body.InnerHtml & buff
 
-        max_scroll = WbGameHistory.Document.Body.ScrollRectangle.Height
         lenght = WbGameHistory.Document.Body.ScrollTop + WbGameHistory.Document.Body.OffsetRectangle.Height
         If lenght + 75 > max_scroll Then
-            WbGameHistory.Document.Body.ScrollTop = max_scroll
+            WbGameHistory.Document.Body.ScrollTop = WbGameHistory.Document.Body.ScrollRectangle.Height
         End If
 
     End Sub
