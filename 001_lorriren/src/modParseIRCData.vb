@@ -268,7 +268,7 @@ Module modParseIRCData
                                             ' operator list stores them without it. Names may
                                             ' arrive over several 353 lines, and 366 closes the
                                             ' list.
-                                            If (params(j).IndexOf("@") = 0) Then
+                                            If (params(j).IndexOf("@") = 0) AndAlso chan.opers.IndexOf(params(j).Replace("@", "")) = -1 Then
                                                 chan.opers.Add(params(j).Replace("@", ""))
                                             End If
                                             j = j + 1
