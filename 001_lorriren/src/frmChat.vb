@@ -104,8 +104,10 @@ Public Class frmChat
 
     Private Sub frmChat_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Closing only minimizes, so the form and its channels stay alive.
-        e.Cancel = True
-        Me.WindowState = FormWindowState.Minimized
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.WindowState = FormWindowState.Minimized
+        End If
     End Sub
 
     Private Sub frmChat_Load(sender As Object, e As EventArgs) Handles MyBase.Load

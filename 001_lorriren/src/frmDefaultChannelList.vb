@@ -8,8 +8,10 @@ Public Class frmDefaultChannelList
     ''' to be shown again.
     ''' </summary>
     Private Sub frmChannelList_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Me.Hide()
-        e.Cancel = True
+        If e.CloseReason = CloseReason.UserClosing Then
+            Me.Hide()
+            e.Cancel = True
+        End If
 
     End Sub
 

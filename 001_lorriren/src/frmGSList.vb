@@ -11,8 +11,10 @@ Public Class frmGSList
     ''' updates that keep arriving.
     ''' </summary>
     Private Sub frmGSList_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        e.Cancel = True
-        Me.Hide()
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
     End Sub
 
     Private Sub frmGSList_Load(sender As Object, e As EventArgs) Handles MyBase.Load

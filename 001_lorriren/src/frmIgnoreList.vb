@@ -5,8 +5,10 @@ Public Class frmIgnoreList
     Private Sub frmIgnoreList_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Cancelling the close keeps this instance alive, so it can be shown again; it is only
         ' hidden.
-        e.Cancel = True
-        Me.Hide()
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
     End Sub
 
     Private Sub frmIgnoreList_Load(sender As Object, e As EventArgs) Handles MyBase.Load

@@ -40,10 +40,12 @@ Public Class frmParamListes
     End Sub
 
     Private Sub frmParamListes_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        ' Every close request is cancelled and the form is only hidden, so the instance keeps its
+        ' A close by the user is cancelled and the form is only hidden, so the instance keeps its
         ' choices and sample rows for the next Show.
-        e.Cancel = True
-        Me.Visible = False
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Visible = False
+        End If
     End Sub
 
     Public Sub New()

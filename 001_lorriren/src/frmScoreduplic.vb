@@ -29,8 +29,10 @@ Public Class frmScoreduplic
     End Sub
     Private Sub frmScoreduplic_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' Evite de le fermer
-        e.Cancel = True
-        Me.Hide()
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
     End Sub
 
     Private Sub frmScoreduplic_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -22,8 +22,10 @@ Public Class frmSmileys
     ''' Cancelling and hiding keeps this instance alive for reuse.
     ''' </summary>
     Private Sub frmSmileys_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        e.Cancel = True
-        Me.Hide()
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
     End Sub
 
     Private Sub frmSmileys_Load(sender As Object, e As EventArgs) Handles Me.Load

@@ -2,8 +2,10 @@ Public Class frmUserInChannel
 
     Private Sub frmUserInChannel_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
 
-        Me.Hide()
-        e.Cancel = True
+        If e.CloseReason = CloseReason.UserClosing Then
+            Me.Hide()
+            e.Cancel = True
+        End If
 
     End Sub
 

@@ -25,8 +25,10 @@ Public Class frmUserList
     Private Sub frmUserList_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' The close is cancelled and the form is hidden, so the same instance and its list are
         ' reused the next time it is shown.
-        e.Cancel = True
-        Hide()
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Hide()
+        End If
     End Sub
 
     Private Sub frmUserList_Load(sender As Object, e As EventArgs) Handles MyBase.Load
