@@ -36,6 +36,9 @@ Public Class BrowserTests
             Assert.Equal("bob", msg.InnerText)
             Assert.True(doc.Body.ScrollTop > 0)
             Assert.Equal("msg", doc.GetElementFromPoint(middle(msg)).Id)
+            ' a message taller than the 75 pixels of slack is scrolled to its end as well
+            page.addHTML("Bonjour<br><br><br><br><br><br><br>à tous<br>")
+            Assert.Equal(doc.Body.ScrollRectangle.Height, doc.Body.ScrollTop + doc.Body.OffsetRectangle.Height)
         End Using
     End Sub
 

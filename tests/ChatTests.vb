@@ -140,6 +140,11 @@ Public Class ChatTests
                 Say("*causerie", "Bonjour bob, ça va ?")
                 Assert.EndsWith("PRIVMSG #causerie :Bonjour bob, ça va ?", bob.WaitLine("PRIVMSG #causerie"))
                 Assert.Contains("alice: Bonjour bob, ça va ?", Shown("#causerie"))
+                ' with no recipient the typed text is kept in the box
+                frmChat1.cmbDestinataire.Text = ""
+                frmChat1.TxtMessage.Text = "Tu es là ?"
+                frmChat1.BtnSend.PerformClick()
+                Assert.Equal("Tu es là ?", frmChat1.TxtMessage.Text)
                 bob.Send("PRIVMSG #causerie Très bien, merci")
                 Assert.True(WaitFor(Function() Shown("#causerie").Contains("bob: Très bien, merci")), boxes.All)
             End Using

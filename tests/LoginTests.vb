@@ -349,6 +349,11 @@ Public Class LoginTests
                 Assert.Equal({"alice", "bob", "carol"}, names())
                 f.cmbSort.SelectedIndex = 2
                 Assert.Equal({"alice", "carol", "bob"}, names())
+                ' a refreshed list is sorted by name, and can be sorted by points again
+                f.gridUserList_update()
+                Assert.Equal({"alice", "bob", "carol"}, names())
+                f.cmbSort.SelectedIndex = 2
+                Assert.Equal({"alice", "carol", "bob"}, names())
                 f.Hide()
             End Using
         End Using
@@ -413,6 +418,10 @@ Public Class LoginTests
             Assert.True(WaitFor(Function() current_user.state = UserStatusEnum.AUTHENTIFIED AndAlso operList.Count > 0 AndAlso frmMotd1.Visible, 20), boxes.All)
             Assert.Equal("modo", operList(0).name)
             Assert.Equal("Operateur", operList(0).className)
+            ' a web site out of reach leaves the list as it was
+            webConf.serv_url = "http://127.0.0.1:1"
+            OperList_get()
+            Assert.Equal("modo", operList(0).name)
             frmMotd1.Hide()
         End Using
     End Sub
