@@ -356,9 +356,7 @@ Public Class Channel
     End Sub
 
     Private Function makeUserLink(ByVal pseudo As String, ByVal colorhtml As String) As String
-        Dim makeUserLink_temp1 As String
-        makeUserLink_temp1 = "orange"
-        Return "<span class=""pseudo"" style='cursor:hand;color:" & colorhtml & ";' onmouseover=""this.style.color='" & makeUserLink_temp1 & "' "" onmouseout=""this.style.color='" & colorhtml & "' "">" & pseudo & "</span>"
+        Return "<span class=""pseudo"" style='cursor:hand;color:" & colorhtml & ";' onmouseover=""this.style.color='orange' "" onmouseout=""this.style.color='" & colorhtml & "' "">" & pseudo & "</span>"
     End Function
 
     Public Sub tabPage_wbMessageElement_MouseClick(ByVal srcElement As HtmlElement, ByVal e As System.Windows.Forms.HtmlElementEventArgs) Handles _tabPage.onwbMessageElement_Click
