@@ -87,7 +87,7 @@ Public Class MDIParent
 
     Private Sub MDIParent_Deactivate(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Deactivate
         ' case of a detector of window
-        If current_user.state >= 2 AndAlso application_desactivated() AndAlso currentGame.gameStatus = GameStatusEnum.G_ACTIVE AndAlso currentGame.Goptions.IndexOf("v") <> -1 Then
+        If current_user.state >= UserStatusEnum.CONNECTED AndAlso application_desactivated() AndAlso currentGame.gameStatus = GameStatusEnum.G_ACTIVE AndAlso currentGame.Goptions.IndexOf("v") <> -1 Then
             ' The first deactivation only shows a one-time warning. Later deactivations send
             ' GEDETECT at most once while event_detect_sent stays True.
             If current_user.event_detect_warn Then
@@ -260,7 +260,7 @@ Public Class MDIParent
         ' tick after the window is back.
         If next_lusers_timer > 0 Then
             next_lusers_timer -= 1
-        ElseIf current_user.state >= 2 AndAlso Not is_minimized() Then
+        ElseIf current_user.state >= UserStatusEnum.CONNECTED AndAlso Not is_minimized() Then
             Msend("lusers" & vbCrLf)
             next_lusers_timer = clientConf.lusers_frequency
         End If

@@ -15,7 +15,7 @@ Public Class frmChat
 
     ''' <summary>
     ''' The text actually sent is the oldest queued entry, not necessarily the argument. Returns
-    ''' False when not connected (state below 2) or when the recipient box is empty, and True once a
+    ''' False when not connected (state below CONNECTED) or when the recipient box is empty, and True once a
     ''' line has gone to Msend.
     ''' </summary>
     Public Function MessageSend(text As String) As Boolean
@@ -23,7 +23,7 @@ Public Class frmChat
         Dim msgSent As Boolean = False
         Dim cleanedDestName As String = ""
 
-        If current_user.state < 2 Then
+        If current_user.state < UserStatusEnum.CONNECTED Then
             MsgBox("Vous n'êtes pas connecté au serveur.", MsgBoxStyle.Information)
             Return False
         End If

@@ -285,7 +285,7 @@ Public Class frmGameCreate
         End If
 
         ' Below state 2 nothing is sent, but the form still hides.
-        If current_user.state < 2 Then
+        If current_user.state < UserStatusEnum.CONNECTED Then
             MsgBox("Impossible de créer une partie." & vbCrLf & "Vous n'êtes pas connecté au serveur.", MsgBoxStyle.Information)
         Else
             Gsend(s & vbCrLf)
