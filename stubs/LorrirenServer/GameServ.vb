@@ -1,7 +1,7 @@
 ' Stand-in for the game's service gameserv (the IRC service that identifies the players, keeps their
 ' friends and ignore lists and runs the games: classic, blitz, against the computer and duplicate).
 ' It keeps real state (bag, racks, board, turns, scores, duplicate rounds) and answers with NOTICEs
-' in the formats that the client's parseGameData reads (ref/protocol.md §3.4). No dictionary: every
+' in the formats that the client's parseGameData reads. No dictionary: every
 ' word is accepted if its placement is right; the computer player simply passes.
 '
 ' Hooks of the IRC part it uses (all are called under IrcServer.SyncRoot; the timer takes it too):

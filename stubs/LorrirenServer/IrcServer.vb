@@ -1,6 +1,6 @@
 ' Stand-in for the game's IRC network (the chat server lorriren connects to after its web login) and
 ' for its bot service botChat (the HPING/HPONG check). The game service gameserv is in GameServ.vb.
-' Lines are sent in the shapes that the client's parseIRCData reads (ref/protocol.md §3).
+' Lines are sent in the shapes that the client's parseIRCData reads.
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Threading

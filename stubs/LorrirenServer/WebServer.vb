@@ -1,7 +1,7 @@
 ' Stand-in for the game's web site (the pages lorriren asks over HTTP: login, room and user lists,
 ' operators, update check, abuse report, pictures, profiles, mini-cards, ads, message of the day, the
 ' update package). Answers are always status 200, as flat <div>KEY:value</div> blocks where the client
-' reads them with parseWebData (ref/protocol.md §4).
+' reads them with parseWebData.
 Imports System.Collections.Specialized
 Imports System.Drawing
 Imports System.IO.Compression
