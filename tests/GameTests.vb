@@ -238,6 +238,8 @@ Public Class GameTests
                                Next
                                click(ex.btnChange)
                            End Sub)
+            ' the program's message loop, idle before the user's click
+            Application.RaiseIdle(EventArgs.Empty)
             click(frmMain1.BtnEchanger)
             ' the program's message loop, once it has nothing to do
             Application.RaiseIdle(EventArgs.Empty)
