@@ -254,7 +254,7 @@ Public Class MDIParent
         End If
 
 
-        ' While the user is logged in (state 2 or more) and the window is neither minimized nor
+        ' While the user is logged in (state CONNECTED or more) and the window is neither minimized nor
         ' inactive, "lusers" is sent each time the counter reaches zero. While the window is
         ' minimized or inactive, the counter stays at zero and the request goes out on the first
         ' tick after the window is back.

@@ -21,7 +21,8 @@ Public Class MyLabel
                     ' breaklimit is shared by all words in this paint, so only the first word that
                     ' overflows is broken.
                     If breaklimit = 0 Then
-                        part = part.Substring(0, Math.Max(0, nr - 1)) & "" & vbNewLine & part.Substring(Math.Max(0, nr - 1))
+                        Dim cut As Integer = Math.Max(0, nr - 1)
+                        part = part.Substring(0, cut) & "" & vbNewLine & part.Substring(cut)
                         breaklimit += 1
                         Exit For
                     End If

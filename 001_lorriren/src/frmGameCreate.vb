@@ -284,7 +284,7 @@ Public Class frmGameCreate
             s &= "i"
         End If
 
-        ' Below state 2 nothing is sent, but the form still hides.
+        ' Below CONNECTED nothing is sent, but the form still hides.
         If current_user.state < UserStatusEnum.CONNECTED Then
             MsgBox("Impossible de créer une partie." & vbCrLf & "Vous n'êtes pas connecté au serveur.", MsgBoxStyle.Information)
         Else

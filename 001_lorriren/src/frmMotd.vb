@@ -14,7 +14,6 @@ Public Class frmMotd
 
         ' Links are hooked on each completed top-level page other than about:blank.
         If e.Url.Equals(wbMotd.Url) AndAlso e.Url.ToString <> "about:blank" Then
-            loaded = True
             Dim allLinks As HtmlElementCollection = wbMotd.Document.Links
             For Each item As HtmlElement In allLinks
                 item.AttachEventHandler("onclick", AddressOf LinkClicked)
@@ -25,7 +24,6 @@ Public Class frmMotd
         Me.Hide()
         wbMotd.Navigate("about:blank")
     End Sub
-    Dim loaded As Boolean
 
     Private Sub frmMotd_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Closing by the user is cancelled so the form instance survives for later loadUrl calls. Clearing the
