@@ -426,4 +426,44 @@ Public Class LoginTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Web_requests_follow_redirects_and_send_cookies_to_a_bare_host()
+        ' a site whose /a sends on to /b, /c, then /d (with a page, as sites do); /boucle sends to itself
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        Dim url As String = "http://127.0.0.1:" & CType(l.LocalEndpoint, IPEndPoint).Port
+        l.Stop()
+        Dim site As New HttpListener
+        site.Prefixes.Add(url & "/")
+        site.Start()
+        Dim seen As New ConcurrentQueue(Of String)
+        Dim answer As AsyncCallback = Nothing
+        answer = Sub(ar)
+                     Try
+                         Dim ctx = site.EndGetContext(ar)
+                         site.BeginGetContext(answer, Nothing)
+                         Dim p As String = ctx.Request.Url.AbsolutePath
+                         seen.Enqueue(p & " " & ctx.Request.Headers("Cookie") & " " & New StreamReader(ctx.Request.InputStream).ReadToEnd())
+                         If p = "/a" Or p = "/b" Or p = "/c" Then ctx.Response.Redirect(Chr(Asc(p(1)) + 1))
+                         If p = "/boucle" Then ctx.Response.Redirect("boucle")
+                         Dim page = Text.Encoding.Default.GetBytes(If(ctx.Response.StatusCode = 200, "fin", "déplacée"))
+                         ctx.Response.OutputStream.Write(page, 0, page.Length)
+                         ctx.Response.Close()
+                     Catch ex As ObjectDisposedException   ' the site is closed
+                     End Try
+                 End Sub
+        site.BeginGetContext(answer, Nothing)
+        Try
+            Assert.Equal("fin", ModHTTP_request.Post_request(url & "/a", "x=1"))
+            Assert.Equal({"/a  x=1", "/b  x=1", "/c  x=1", "/d  x=1"}, seen)
+            Dim ex = Assert.Throws(Of WebException)(Function() ModHTTP_request.Post_request(url & "/boucle", "x=1"))
+            Assert.Equal("Trop de redirections: " & url & "/boucle", ex.Message)
+            Assert.Equal("fin", ModHTTP_request.Get_request(url, "session=1"))
+            Assert.Equal("fin", ModHTTP_request.Post_request(url, "x=1", "session=1"))
+            Assert.Equal({"/ session=1 ", "/ session=1 x=1"}, seen.Skip(seen.Count - 2))
+        Finally
+            site.Close()
+        End Try
+    End Sub
+
 End Class

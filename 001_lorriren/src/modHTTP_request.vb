@@ -21,7 +21,7 @@ Module ModHTTP_request
             End If
             If cookies <> "" Then
                 request.CookieContainer = New CookieContainer() 'resets cookies
-                request.CookieContainer.SetCookies(New System.Uri(url.Substring(0, url.IndexOf("/", 8))), cookies)
+                request.CookieContainer.SetCookies(New System.Uri(request.RequestUri, "/"), cookies)
             End If
             response = request.GetResponse()
             read = New StreamReader(response.GetResponseStream(), System.Text.Encoding.Default)
@@ -35,7 +35,7 @@ Module ModHTTP_request
         End Try
     End Function
 
-    Function Post_request(ByVal url As String, ByVal data As String, Optional ByVal cookies As String = "", Optional ByVal proxy As String = Nothing, Optional ByVal proxyport As Integer = 0, Optional ByVal timeout As Integer = 30000, Optional ByVal login As String = "", Optional ByVal pass As String = "") As String
+    Function Post_request(ByVal url As String, ByVal data As String, Optional ByVal cookies As String = "", Optional ByVal proxy As String = Nothing, Optional ByVal proxyport As Integer = 0, Optional ByVal timeout As Integer = 30000, Optional ByVal login As String = "", Optional ByVal pass As String = "", Optional ByVal redirections As Integer = 50) As String
         Dim incoming_data As String = ""
         Try
             Dim response As HttpWebResponse
@@ -53,7 +53,7 @@ Module ModHTTP_request
             End If
             If cookies <> "" Then
                 request.CookieContainer = New CookieContainer() 'resets cookies
-                request.CookieContainer.SetCookies(New System.Uri(url.Substring(0, url.IndexOf("/", 8))), cookies)
+                request.CookieContainer.SetCookies(New System.Uri(request.RequestUri, "/"), cookies)
             End If
             request.Method = "POST"
             request.ContentType = "application/x-www-form-urlencoded"
@@ -70,8 +70,10 @@ Module ModHTTP_request
 
             Dim header As String = response.Headers.Item("Location")
             If header <> "" And header <> Nothing Then
-                'redirection of the page
-                Return Post_request(header, data, cookies, proxy, proxyport, timeout, login, pass)
+                'redirection of the page (a relative location is read from this page's address)
+                response.Close()
+                If redirections = 0 Then Throw New WebException("Trop de redirections: " & url)
+                Return Post_request(New Uri(request.RequestUri, header).AbsoluteUri, data, cookies, proxy, proxyport, timeout, login, pass, redirections - 1)
             Else
                 read = New StreamReader(response.GetResponseStream(), System.Text.Encoding.Default)
                 incoming_data = read.ReadToEnd
