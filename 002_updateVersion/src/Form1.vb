@@ -21,7 +21,7 @@ Public Class Form1
         Dim arg1 As String = "update"
 
 
-        urlFile = "http://dl.editeur.example/produit/update/package.zip"
+        urlFile = "https://dl.editeur.example/produit/update/package.zip"
 
         infoPath = Application.StartupPath & "\update"
 
