@@ -47,7 +47,7 @@ Public Class ChatServer
         Next
     End Sub
 
-    Private Shared Function freePort() As Integer
+    Friend Shared Function freePort() As Integer
         Dim l As New TcpListener(IPAddress.Loopback, 0)
         l.Start()
         Dim p As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
@@ -429,10 +429,7 @@ Public Class LoginTests
     <Fact>
     Public Sub Web_requests_follow_redirects_and_send_cookies_to_a_bare_host()
         ' a site whose /a sends on to /b, /c, then /d (with a page, as sites do); /boucle sends to itself
-        Dim l As New TcpListener(IPAddress.Loopback, 0)
-        l.Start()
-        Dim url As String = "http://127.0.0.1:" & CType(l.LocalEndpoint, IPEndPoint).Port
-        l.Stop()
+        Dim url As String = "http://127.0.0.1:" & ChatServer.freePort()
         Dim site As New HttpListener
         site.Prefixes.Add(url & "/")
         site.Start()

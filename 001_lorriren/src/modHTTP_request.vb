@@ -73,7 +73,7 @@ Module ModHTTP_request
                 'redirection of the page (a relative location is read from this page's address)
                 response.Close()
                 If redirections = 0 Then Throw New WebException("Trop de redirections: " & url)
-                Return Post_request(New Uri(request.RequestUri, header).AbsoluteUri, data, cookies, proxy, proxyport, timeout, login, pass, redirections - 1)
+                Return Post_request(New System.Uri(request.RequestUri, header).AbsoluteUri, data, cookies, proxy, proxyport, timeout, login, pass, redirections - 1)
             Else
                 read = New StreamReader(response.GetResponseStream(), System.Text.Encoding.Default)
                 incoming_data = read.ReadToEnd
